@@ -1,0 +1,135 @@
+Imports System.IO
+Public Class frmTextEditor
+    Const MOUSEEVENTF_LEFTDOWN As Integer = &H2
+    Const MOUSEEVENTF_LEFTUP As Integer = &H4
+
+    Public Declare Sub mouse_event Lib "user32.dll" (ByVal dwFlags As Long, ByVal dx As Long, ByVal dy As Long, ByVal cButtons As Long, ByVal dwExtraInfo As Long)
+    Public sText As String
+    Public bIsNew As Boolean
+    Public bPreview As Boolean = False
+
+    Dim bChanged As Boolean = False
+
+    Private Sub frmTextEditor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If bChanged Then
+            If frmMain.YesNo("Save changes?") = Windows.Forms.DialogResult.Yes Then
+                btnSave_Click(Nothing, Nothing)
+            End If
+        End If
+    End Sub
+    Private Sub frmTextEditor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Do_LMouseClick()
+        Me.txtEditor.Font = frmMain.txtMessage.Font
+
+        If frmMain.DataGrid.RowCount <> 0 Then
+            cmFields.Items.Clear()
+
+            For I = 0 To frmMain.DataGrid.Columns.Count - 1
+                ' A column headed Name becomes the item %Name%.
+                cmFields.Items.Add("%" & frmMain.DataGrid.Columns(I).HeaderText & "%")
+            Next
+        End If
+
+        ' Setting Text raises TextChanged, which sets bChanged, so preview mode clears it again
+        ' below to avoid a save prompt on close.
+        Me.txtEditor.Text = sText
+        txtEditor.ReadOnly = bPreview
+        If bPreview = True Then
+            cboF.Enabled = False
+            cboSize.Enabled = False
+            btnPaste.Enabled = False
+            btnCut.Enabled = False
+            bChanged = False
+            cmFields.Enabled = False
+        End If
+    End Sub
+
+
+#Region " Editing Pop-up Menu Stuff"
+    Public Sub Do_LMouseClick()
+        ' With zero offsets and no absolute flag, this clicks at the current pointer position.
+        mouse_event(MOUSEEVENTF_LEFTDOWN, 0, 0, 0, 0)
+        mouse_event(MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
+    End Sub
+    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
+        txtEditor.Copy()
+    End Sub
+
+    Private Sub btnPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPaste.Click
+        txtEditor.Paste()
+
+    End Sub
+
+    Private Sub btnCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCut.Click
+        txtEditor.Cut()
+    End Sub
+
+    Private Sub btnUndo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUnDo.Click
+        txtEditor.Undo()
+    End Sub
+#End Region
+
+#Region "Spell Check"
+    Private Sub SpellClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpell.Click
+        Speller.Dictionary = WordDictionary1
+        Speller.Text = txtEditor.Text
+        Speller.SpellCheck()
+    End Sub
+    Private Sub SpellChecker_DeletedWord(ByVal sender As System.Object, ByVal e As NetSpell.SpellChecker.SpellingEventArgs) Handles Speller.DeletedWord
+        ' Replace removes every occurrence of the word in the whole text, including inside other
+        ' words, not just the one the checker stopped on.
+        txtEditor.Text = txtEditor.Text.Replace(e.Word, "")
+    End Sub
+    Private Sub SpellChecker_ReplacedWord(ByVal sender As System.Object, ByVal e As NetSpell.SpellChecker.ReplaceWordEventArgs) Handles Speller.ReplacedWord
+        ' Replaces every occurrence of the word, including inside longer words.
+        txtEditor.Text = txtEditor.Text.Replace(e.Word, e.ReplacementWord)
+    End Sub
+#End Region
+
+    Private Sub cboF_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboF.SelectedIndexChanged, cboSize.SelectedIndexChanged
+        ' This runs when either combo changes. Until both have a selection, or if the size is not
+        ' a number, the exception is swallowed and the font stays as it was.
+        Try
+            Dim mFont As String = cboF.SelectedItem.ToString
+            Dim mFontSize As Integer = CInt(cboSize.SelectedItem.ToString)
+            txtEditor.Font = New Font(mFont, mFontSize)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        Dim sf As New Windows.Forms.SaveFileDialog
+
+        sf.Filter = "text files (*.txt)|*.txt|All files (*.*)|*.*"
+
+        sf.ShowDialog()
+
+        ' A cancelled dialog leaves FileName empty, so nothing is written and the editor stays
+        ' open.
+        If sf.FileName <> "" Then
+            Dim mWriter As New StreamWriter(sf.FileName)
+            mWriter.Write(txtEditor.Text)
+            mWriter.Close()
+
+            frmMain.txtMessage.Font = Me.txtEditor.Font
+            frmMain.txtMessage.Text = Me.txtEditor.Text
+            ' This is cleared before Close so FormClosing does not ask to save again.
+            bChanged = False
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub txtEditor_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEditor.TextChanged
+        bChanged = True
+    End Sub
+
+    Private Sub cmFields_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cmFields.ItemClicked
+        ' The placeholder goes in at the caret and any selection stays. Reassigning Text moves the
+        ' caret and marks the text as changed.
+        txtEditor.Text() = txtEditor.Text().Insert(txtEditor.SelectionStart, e.ClickedItem.Text)
+    End Sub
+
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        Me.Close()
+    End Sub
+End Class
