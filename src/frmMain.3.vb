@@ -179,9 +179,8 @@ Partial Public Class frmMain
             End If
 
             If oFD.FileName <> "" Then
-                ' The folder is the path up to the last backslash, e.g. "C:\Lists\a.csv" gives
-                ' "C:\Lists".
-                If Not bReadDef Then gsLastDir = oFD.FileName.Substring(0, oFD.FileName.LastIndexOf("\"))
+                ' The folder of the chosen file, e.g. "C:\Lists\a.csv" gives "C:\Lists".
+                If Not bReadDef Then gsLastDir = IO.Path.GetDirectoryName(oFD.FileName)
 
                 If Not IsFileOpen(oFD.FileName) Then
 

@@ -99,7 +99,7 @@ Partial Public Class frmMain
 
             If oFD.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
                 ' Remembers the folder of the chosen file so the next dialog opens there.
-                gsLastDir = oFD.FileName.Substring(0, oFD.FileName.LastIndexOf("\"))
+                gsLastDir = IO.Path.GetDirectoryName(oFD.FileName)
                 ' Files locked by another program are refused before they are added.
                 If Not IsFileOpen(oFD.FileName) Then
                     cboAttachments.Items.Add(oFD.FileName)
@@ -162,7 +162,7 @@ Partial Public Class frmMain
             If oFD.FileName <> "" Then
                 ' While the defaults are being read, the last-used folder is left unchanged.
                 If bReadDef = False Then
-                    gsLastDir = oFD.FileName.Substring(0, oFD.FileName.LastIndexOf("\"))
+                    gsLastDir = IO.Path.GetDirectoryName(oFD.FileName)
                 End If
                 If Not IsFileOpen(oFD.FileName) Then
                     btnCloseMsg.Enabled = True

@@ -34,7 +34,7 @@ Partial Public Class frmMain
                 Me.Cursor = Cursors.WaitCursor
                 ' Keeps the folder without its trailing backslash, so "C:\Mail\run.log" gives
                 ' "C:\Mail" and the next dialog opens there.
-                gsLastDir = oSD.FileName.Substring(0, oSD.FileName.LastIndexOf("\"))
+                gsLastDir = IO.Path.GetDirectoryName(oSD.FileName)
                 sw = New StreamWriter(oSD.FileName)
 
                 'Write col headers
@@ -103,7 +103,7 @@ Partial Public Class frmMain
             oSD.FileName = ""
 
             If oSD.ShowDialog <> System.Windows.Forms.DialogResult.Cancel Then
-                gsLastDir = oSD.FileName.Substring(0, oSD.FileName.LastIndexOf("\"))
+                gsLastDir = IO.Path.GetDirectoryName(oSD.FileName)
                 Try
                     sw = New StreamWriter(oSD.FileName)
 
@@ -269,7 +269,7 @@ Partial Public Class frmMain
         oFD.FileName = ""
 
         If oFD.ShowDialog <> System.Windows.Forms.DialogResult.Cancel Then
-            gsLastDir = oFD.FileName.Substring(0, oFD.FileName.LastIndexOf("\"))
+            gsLastDir = IO.Path.GetDirectoryName(oFD.FileName)
             If Not IsFileOpen(oFD.FileName) Then
                 bReadDef = True
                 ' ReadDef fills txtAddressFile and lblFileName before the two open handlers run.
@@ -284,7 +284,7 @@ Partial Public Class frmMain
             Else
                 ErrorMsg("File is open in another program!")
             End If
-            gsLastDir = oFD.FileName.Substring(0, oFD.FileName.LastIndexOf("\"))
+            gsLastDir = IO.Path.GetDirectoryName(oFD.FileName)
         End If
     End Sub
 
@@ -514,7 +514,7 @@ Partial Public Class frmMain
 
         If oSD.ShowDialog <> System.Windows.Forms.DialogResult.Cancel Then
 
-            gsLastDir = oSD.FileName.Substring(0, oSD.FileName.LastIndexOf("\"))
+            gsLastDir = IO.Path.GetDirectoryName(oSD.FileName)
 
             Me.Cursor = Cursors.WaitCursor
             sw = New StreamWriter(oSD.FileName)

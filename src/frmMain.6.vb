@@ -32,7 +32,7 @@ Partial Public Class frmMain
             oFD.RestoreDirectory = True
             oFD.ShowDialog()
 
-            gsLastDir = oFD.FileName.Substring(0, oFD.FileName.LastIndexOf("\"))
+            gsLastDir = IO.Path.GetDirectoryName(oFD.FileName)
 
             If Not oFD.FileName = "" Then
                 If IsFileOpen(oFD.FileName) = False Then

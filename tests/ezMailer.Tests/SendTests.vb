@@ -1,0 +1,149 @@
+Imports ezMailer
+
+''' <summary>The Send tab: a run, pause / resume / stop, definitions and the unattended start.</summary>
+Public Class SendTests
+    ''' <summary>A window with a list, a text message and this machine's SMTP server, ready to Start.</summary>
+    Private Shared Function Ready(f As frmMain, list As String) As frmMain
+        AddressTests.Open(f, list)
+        Click(f, "ButtonX7_Click")
+        f.radText.Checked = True
+        f.txtSubject.Text = "Hello"
+        f.txtMessage.Text = "Dear %Name%,"
+        Click(f, "ButtonX8_Click")
+        UseIn(f)
+        Click(f, "ButtonX6_Click")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Start_SendsOneMergedMailPerRecipient_LogsFailures_AddsHistory()
+        Dim fixedFile = MakeFile("fixed.txt", "fixed part")
+        Dim rowFile = MakeFile("row.txt", "row part")
+        Dim list = MakeFile("list.csv", "Name,EMail,ATTACH", "Ann,ann@send.test," & rowFile, "Bob,,", "Cid,cid@send.test,/no/such/file.pdf", "Dan,dan@send.test," & rowFile)
+        Run(Sub()
+                Dim f = Ready(MainWindow(), list)
+                f.cboAttachments.Items.Add(fixedFile)
+                f.chkRead.Checked = True
+                Click(f, "cmdStart_Click")
+                Dim ann = MailsTo("ann@send.test")
+                Assert.Single(ann)
+                Assert.Contains("Dear Ann,", ann(0))
+                Assert.Contains("Trial Edition", ann(0))
+                Assert.Contains("Disposition-Notification-To: <sender@ezmailer.test>", ann(0))
+                Assert.Contains("filename=fixed.txt", ann(0).Replace("""", ""))
+                Assert.Contains("filename=row.txt", ann(0).Replace("""", ""))
+                Assert.Single(MailsTo("dan@send.test"))
+                Assert.Empty(MailsTo("cid@send.test"))
+                Dim log = Enumerable.Range(0, f.LogGrid.RowCount).Select(Function(r) CStr(f.LogGrid.Rows(r).Cells(3).Value)).ToList()
+                Assert.Contains("ERROR:  Blank E-Mail Address", log)
+                Assert.Contains("Attachment not found!", log)
+                Assert.Equal(2, log.Where(Function(s) s = "Sent").Count())
+                Assert.Equal(1, f.HistoryGrid.RowCount - If(f.HistoryGrid.AllowUserToAddRows, 1, 0))
+                Assert.Contains("Finished - Error(s) occurred" & vbCrLf & "please check Program Log!", Said)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PauseKeepsThePlaceForResume_StopStartsOver()
+        Dim list = MakeFile("list.csv", "Name,EMail", "Ann,ann@pause.test", "Bob,bob@pause.test", "Cid,cid@pause.test")
+        Run(Sub()
+                Dim f = Ready(MainWindow(), list)
+                Dim press = Sub(handler As String)
+                                Dim t As New Timer With {.Interval = 1}
+                                AddHandler t.Tick, Sub()
+                                                       t.Stop()
+                                                       Click(f, handler)
+                                                   End Sub
+                                t.Start()
+                            End Sub
+                press("cmdPause_Click")
+                Click(f, "cmdStart_Click")
+                Assert.Equal(1, f.iRow)
+                Assert.Single(MailsTo("ann@pause.test"))
+                Assert.Empty(MailsTo("bob@pause.test"))
+                press("cmdStop_Click")
+                Click(f, "cmdStart_Click")
+                Assert.Equal(0, f.iRow)
+                Assert.Single(MailsTo("bob@pause.test"))
+                Assert.Empty(MailsTo("cid@pause.test"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Definition_SavedAndOpenedAgain_RestoresEverySetting()
+        Dim list = AddressTests.List("list.csv", 2)
+        Dim message = MakeFile("msg.txt", "Dear %Name%,")
+        Dim attachment = MakeFile("a.txt", "a")
+        Dim def = IO.Path.Combine(IO.Path.GetDirectoryName(list), "job.def")
+        Run(Sub()
+                Dim f = MainWindow()
+                AddressTests.Open(f, list)
+                f.radText.Checked = True
+                Files.Enqueue(message)
+                Click(f, "cmdOpen_Click")
+                f.txtSubject.Text = "Subject line"
+                f.cboAttachments.Items.Add(attachment)
+                UseIn(f)
+                f.radPassword.Checked = True
+                f.txtUsername.Text = "user"
+                f.txtPassword.Text = "pw"
+                f.chkSSL.Checked = True
+                f.cboBatch.SelectedIndex = 2
+                f.chkDelivery.Checked = True
+                Files.Enqueue(def)
+                Click(f, "cmdSaveDef_Click")
+                Assert.Contains("Saved...", Said)
+
+                f = MainWindow()
+                Files.Enqueue(def)
+                Click(f, "btnOpenDef_Click")
+                Assert.Equal("127.0.0.1", f.txtSMTP.Text)
+                Assert.Equal(CStr(Port), f.txtPort.Text)
+                Assert.Equal("user", f.txtUsername.Text)
+                Assert.Equal("pw", f.txtPassword.Text)
+                Assert.True(f.radPassword.Checked)
+                Assert.True(f.chkSSL.Checked)
+                Assert.Equal(2, f.cboBatch.SelectedIndex)
+                Assert.True(f.chkSMTPWait.Checked)
+                Assert.True(f.chkDelivery.Checked)
+                Assert.False(f.chkRead.Checked)
+                Assert.True(f.radText.Checked)
+                Assert.Equal("Subject line", f.txtSubject.Text)
+                Assert.Equal(list, f.txtAddressFile.Text)
+                Assert.Equal("2", f.txtRecords.Text)
+                Assert.Equal("Dear %Name%," & vbLf, f.txtMessage.Text)
+                Assert.Equal(attachment, f.cboAttachments.Items(0).ToString())
+                Assert.True(f.btnStart.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Unattended_RunsTheDefinitionSendsHtmlAndWritesItsLog()
+        MailServer.Start()
+        Dim home = IO.Path.Combine(IO.Path.GetTempPath(), "home" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(home, ".config/DraviVel/ezMailer"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(home, "ezMailer"))
+        MakeDatabase(IO.Path.Combine(home, ".config/DraviVel/ezMailer/ezMailer.db3"))
+        Dim list = MakeFile("list.csv", "Name,EMail", "Ann,ann@auto.test", "Bob,bob@auto.test")
+        Dim page = MakeFile("msg.htm", "<HTML><HEAD><TITLE>Auto</TITLE></HEAD><BODY><P>Dear %Name%, see &amp; read</P></BODY></HTML>")
+        Dim def = MakeFile("job.def", "[EMail]", "From=auto@ezmailer.test", "Name=Auto", "SMTP=127.0.0.1", "Port=" & Port,
+                           "Username=", "Password=", "SSL=0", "Authenticate=0", "[Batch]", "Size=0", "Wait=0", "SMTPWait=True",
+                           "[Address List]", "File=" & list, "EMail=1", "[Message]", "Format=1", "File=" & page,
+                           "Subject=""Auto""", "Attachments=", "Delivery=False", "NonDelivery=False", "Read=False")
+        Dim psi As New ProcessStartInfo("mono", """" & IO.Path.Combine(Bin, "ezMailer.exe") & """ """ & def & """") With {.UseShellExecute = False}
+        psi.EnvironmentVariables("HOME") = home
+        Using p = Process.Start(psi)
+            Assert.True(p.WaitForExit(180000))
+        End Using
+        Dim logs = IO.Directory.GetFiles(IO.Path.Combine(home, "ezMailer"), "ezMailer*.log")
+        Assert.Single(logs)
+        Dim log = IO.File.ReadAllText(logs(0))
+        Assert.Contains("Finished - 2 Emails sent.", log)
+        Assert.Contains("Message Sent To:  ann@auto.test", log)
+        Dim ann = MailsTo("ann@auto.test")
+        Assert.Single(ann)
+        Assert.Contains("Content-Type: text/html", ann(0))
+        Assert.Contains("Dear Ann, see & read", ann(0))
+        Assert.Contains("<P>Dear Ann, see &amp; read</P><P>Sent using DraviVel ezMailer Version 2.10 Trial Edition</P></BODY>", ann(0))
+    End Sub
+End Class

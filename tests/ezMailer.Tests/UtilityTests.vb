@@ -1,0 +1,161 @@
+Imports ezMailer
+
+''' <summary>The Utilities tab: open, save, close, filter, split, column menu, merge, print.</summary>
+Public Class UtilityTests
+    Private Shared Sub Open(f As frmMain, path As String, Optional header As Boolean = True)
+        f.chkUtilHeaderRow.Checked = header
+        Files.Enqueue(path)
+        Click(f, "btnUtilOpenAddFile_Click")
+    End Sub
+
+    Private Shared Function Cells(f As frmMain, col As Integer) As List(Of String)
+        Return f.UtilDataGrid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Visible).Select(Function(r) CStr(r.Cells(col).Value)).ToList()
+    End Function
+
+    Private Shared Sub Menu(f As frmMain, col As Integer, item As ToolStripItem)
+        Dim cell = f.UtilDataGrid.GetCellDisplayRectangle(col, -1, False)
+        Click(f, "UtilDataGridView1_MouseDown", New MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0))
+        Click(f, "cmColumns_ItemClicked", New ToolStripItemClickedEventArgs(item))
+        f.cmUtils.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OpenWithOrWithoutHeader_SaveCsvQuotedOrTabbed_CloseAsksToSave()
+        Dim path = MakeFile("list.txt", "ann smith" & vbTab & "ann@u.test", "bob" & vbTab & "bob@u.test")
+        Dim dir = IO.Path.GetDirectoryName(path)
+        Run(Sub()
+                Dim f = MainWindow()
+                Open(f, path, header:=False)
+                Assert.Equal("Col1", f.UtilDataGrid.Columns(0).HeaderText)
+                Assert.Equal("2", f.txtUtilRecs.Text)
+                Files.Enqueue(IO.Path.Combine(dir, "out.csv"))
+                Click(f, "btnUtilSave_Click")
+                Assert.Equal({"""Col1"",""Col2""", """ann smith"",""ann@u.test""", """bob"",""bob@u.test"""}, IO.File.ReadAllLines(IO.Path.Combine(dir, "out.csv")))
+                Open(f, IO.Path.Combine(dir, "out.csv"))
+                Assert.Equal("Col1", f.UtilDataGrid.Columns(0).HeaderText)
+                Assert.Equal("2", f.txtUtilRecs.Text)
+                Menu(f, 0, f.cmUtils.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Proper Capitalization"))
+                Files.Enqueue(IO.Path.Combine(dir, "out.txt"))
+                Click(f, "btnUtilClose_Click")
+                Assert.Contains("Save changes?", Said)
+                Assert.Equal("Ann Smith" & vbTab & "ann@u.test", IO.File.ReadAllLines(IO.Path.Combine(dir, "out.txt"))(1))
+                Assert.Equal(0, f.UtilDataGrid.ColumnCount)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Filter_HidesAndLogsDuplicateBlankMalformedAndSuspiciousAddresses()
+        Dim path = MakeFile("list.csv", "Name,EMail", "A,good@f.test", "B,good@f.test", "C,", "D,not-an-address", "E,unsubscribe@f.test", "F,other@f.test")
+        Run(Sub()
+                Dim f = MainWindow()
+                Open(f, path)
+                Click(f, "btnFilter_Click")
+                Assert.Equal({"good@f.test", "other@f.test"}, Cells(f, 1))
+                Assert.Equal("2", f.txtUtilRecs.Text)
+                Dim log = f.LogGrid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(2).Value) & " " & CStr(r.Cells(1).Value)).ToList()
+                Assert.Equal(4, log.Count)
+                Assert.Contains("ERROR:  Suspicious unsubscribe@f.test", log)
+                Assert.Contains("ERROR:  Missing/Invalid not-an-address", log)
+                Assert.Contains(Said, Function(s) s.StartsWith("4 Duplicate/invalid addresses found and removed."))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Split_WritesFilesOfNRecords()
+        Dim rows = Enumerable.Range(1, 300).Select(Function(i) "N" & i & ",n" & i & "@s.test")
+        Dim path = MakeFile("list.csv", {"Name,EMail"}.Concat(rows).ToArray())
+        Dim outDir = IO.Path.GetDirectoryName(MakeFile("x", ""))
+        Run(Sub()
+                Dim f = MainWindow()
+                Open(f, path)
+                OnDialog = Function(d)
+                               If TypeOf d IsNot frmSplitFile Then Return False
+                               Dim s = DirectCast(d, frmSplitFile)
+                               s.txtFolder.Text = outDir
+                               s.txtBaseName.Text = "part"
+                               s.cboRecords.SelectedIndex = 0
+                               s.radTab.Checked = True
+                               s.cmdOK.PerformClick()
+                               Return True
+                           End Function
+                Click(f, "btnSplitFile_Click")
+                Assert.Equal(26, IO.File.ReadAllLines(IO.Path.Combine(outDir, "part1.txt")).Length)
+                Assert.False(IO.File.Exists(IO.Path.Combine(outDir, "part2.txt")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ColumnMenu_EditsHeaderFindsSortsAndDeletes()
+        Dim path = MakeFile("list.csv", "Name,EMail,City", "Cid,c@m.test,X", "Ann,a@m.test,Y", "Bob,b@m.test,Z")
+        Run(Sub()
+                Dim f = MainWindow()
+                Open(f, path)
+                Dim item = Function(t As String) f.cmUtils.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = t)
+                OnDialog = Function(d)
+                               If TypeOf d IsNot frmColHeader Then Return False
+                               Dim c = DirectCast(d, frmColHeader)
+                               c.txtColumn.Text = "Town"
+                               c.cmdOK.PerformClick()
+                               Return True
+                           End Function
+                Menu(f, 2, item("Edit Column Header"))
+                Assert.Equal("Town", f.UtilDataGrid.Columns(2).HeaderText)
+                Menu(f, 0, item("Sort Descending"))
+                Assert.Equal({"Cid", "Bob", "Ann"}, Cells(f, 0))
+                f.txtFind.Text = "bob"
+                Menu(f, 0, f.btnFind)
+                Assert.Equal("Bob", f.UtilDataGrid.CurrentRow.Cells(0).Value)
+                Menu(f, 0, item("Delete Selected Row"))
+                Assert.Equal({"Ann", "Cid"}, Cells(f, 0))
+                Menu(f, 2, item("Delete Column"))
+                Assert.Equal(2, f.UtilDataGrid.ColumnCount)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Merge_MatchesColumnsByHeaderAndAppendsTheRows()
+        Dim first = MakeFile("a.csv", "Name,EMail,City", "Ann,a@g.test,X")
+        Dim second = MakeFile("b.csv", "email,name", "b@g.test,Bob")
+        Run(Sub()
+                Dim f = MainWindow()
+                Open(f, first)
+                f.chkMerge.Checked = True
+                Open(f, second)
+                Assert.True(f.MergeGrid.Visible)
+                Assert.Equal("Filler#1", f.MergeGrid.Columns(2).HeaderText)
+                Click(f, "btnMerge_Click")
+                Assert.Equal({"a@g.test", "b@g.test"}, Cells(f, 1))
+                Assert.Equal({"Ann", "Bob"}, Cells(f, 0))
+                Assert.Contains("Merge complete", Said)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Print_PreviewsThePagesWithPageButtonsZoomAndPageViews()
+        Dim rows = Enumerable.Range(1, 120).Select(Function(i) "N" & i & ",n" & i & "@p.test")
+        Dim path = MakeFile("list.csv", {"Name,EMail"}.Concat(rows).ToArray())
+        Run(Sub()
+                Dim f = MainWindow()
+                Open(f, path)
+                Dim seen As New List(Of Integer)
+                OnDialog = Function(d)
+                               If TypeOf d IsNot frmPrintPreview Then Return False
+                               Dim p = DirectCast(d, frmPrintPreview)
+                               p.ppv.InvalidatePreview()
+                               Application.DoEvents()
+                               seen.Add(p.mTotalPages)
+                               Click(p, "NextClick")
+                               seen.Add(p.ppv.StartPage)
+                               Click(p, "PreviousClick")
+                               seen.Add(p.ppv.StartPage)
+                               p.cboView.SelectedIndex = 2
+                               seen.Add(p.ppv.Columns * p.ppv.Rows)
+                               Click(p, "cmdClose_Click")
+                               Return True
+                           End Function
+                Click(f, "btnPrint_Click")
+                Assert.True(seen(0) > 1)
+                Assert.Equal({1, 0, 4}, seen.Skip(1))
+            End Sub)
+    End Sub
+End Class
