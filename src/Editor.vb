@@ -39,6 +39,7 @@ Namespace LiveSwitch.TextControl
             oBar.Items.AddRange(New ToolStripItem() {SaveNew, [Exit]})
             Me.ContextMenuStrip = New ContextMenuStrip
             txtBody.ContextMenuStrip = Me.ContextMenuStrip
+            txtBody.ContextMenu = Nothing
             Me.Controls.Add(txtBody)
             Me.Controls.Add(oBar)
             Me.ActiveControl = txtBody
@@ -46,8 +47,9 @@ Namespace LiveSwitch.TextControl
         End Sub
 
         ''' <summary>
-        ''' The whole page. Nothing or "" leaves an empty page, a page without a body tag is all body,
-        ''' and the title is written as &lt;TITLE&gt;, the form the main window reads the subject from.
+        ''' The whole page. Nothing or "" leaves an empty page, a page without a body tag is all body.
+        ''' The HTML, HEAD, TITLE and BODY tags are written in capitals, the form that the main window
+        ''' reads the subject from (&lt;TITLE&gt;) and puts the trial footer before (&lt;/BODY&gt;).
         ''' </summary>
         Public Property DocumentText As String
             Get
@@ -55,7 +57,7 @@ Namespace LiveSwitch.TextControl
             End Get
             Set(ByVal value As String)
                 If value = "" Then value = "<html><head></head><body></body></html>"
-                value = Regex.Replace(value, "<(/?)title>", "<$1TITLE>", RegexOptions.IgnoreCase)
+                value = Regex.Replace(value, "</?(html|head|title|body)\b", Function(t As Match) t.Value.ToUpper, RegexOptions.IgnoreCase)
                 Dim m As Match = Regex.Match(value, "^(.*?<body\b[^>]*>)(.*)(</body>.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
                 If m.Success Then
                     sHead = m.Groups(1).Value
@@ -66,6 +68,7 @@ Namespace LiveSwitch.TextControl
                     sTail = ""
                     txtBody.Text = value
                 End If
+                txtBody.Select(0, 0)
             End Set
         End Property
 
@@ -88,11 +91,13 @@ Namespace LiveSwitch.TextControl
         End Property
 
         ''' <summary>
-        ''' The body without its tags; setting it replaces the body with that text.
+        ''' The body without its tags, a line break for each break, paragraph, cell or row tag; setting it
+        ''' replaces the body with that text.
         ''' </summary>
         Public Property BodyText As String
             Get
-                Return Net.WebUtility.HtmlDecode(Regex.Replace(txtBody.Text, "<[^>]*>", ""))
+                Dim sText As String = Regex.Replace(txtBody.Text, "<(br|/?(p|div|tr|td|th|li|h\d|table))\b[^>]*>", vbCrLf, RegexOptions.IgnoreCase)
+                Return Net.WebUtility.HtmlDecode(Regex.Replace(sText, "<[^>]*>", ""))
             End Get
             Set(ByVal value As String)
                 txtBody.Text = Net.WebUtility.HtmlEncode(value)

@@ -312,11 +312,9 @@ Module MainModule
                 If Val(frmMain.txtPort.Text) > 0 Then
                     .Port = CInt(frmMain.txtPort.Text)
                 End If
-                If frmMain.txtUsername.Text.Trim = "" Then
-                    .UseDefaultCredentials = True
-                Else
-                    .UseDefaultCredentials = False
-                End If
+                ' A blank username sends the empty credentials below, which a server without AUTH
+                ' ignores; Mono's SmtpClient refuses UseDefaultCredentials = True.
+                .UseDefaultCredentials = False
                 .EnableSsl = frmMain.chkSSL.Checked
                 .Credentials = sUser
             End With

@@ -535,7 +535,7 @@ Partial Class frmMain
         Me.PanelSettings.Controls.Add(Me.GroupPanel9)
         Me.PanelSettings.Location = New System.Drawing.Point(150, 110)
         Me.PanelSettings.Name = "PanelSettings"
-        Me.PanelSettings.Size = New System.Drawing.Size(700, 390)
+        Me.PanelSettings.Size = New System.Drawing.Size(700, 350)
         Me.PanelSettings.TabIndex = 1
         '
         'GroupPanel1
@@ -547,7 +547,7 @@ Partial Class frmMain
         Me.GroupPanel1.Controls.Add(Me.chkSSL)
         Me.GroupPanel1.Location = New System.Drawing.Point(0, 0)
         Me.GroupPanel1.Name = "GroupPanel1"
-        Me.GroupPanel1.Size = New System.Drawing.Size(345, 120)
+        Me.GroupPanel1.Size = New System.Drawing.Size(345, 110)
         Me.GroupPanel1.TabIndex = 0
         Me.GroupPanel1.Text = "SMTP Server"
         '
@@ -598,7 +598,7 @@ Partial Class frmMain
         Me.GroupPanel2.Controls.Add(Me.txtName)
         Me.GroupPanel2.Location = New System.Drawing.Point(355, 0)
         Me.GroupPanel2.Name = "GroupPanel2"
-        Me.GroupPanel2.Size = New System.Drawing.Size(345, 120)
+        Me.GroupPanel2.Size = New System.Drawing.Size(345, 110)
         Me.GroupPanel2.TabIndex = 1
         Me.GroupPanel2.Text = "Sender"
         '
@@ -641,9 +641,9 @@ Partial Class frmMain
         Me.GroupPanel3.Controls.Add(Me.txtUsername)
         Me.GroupPanel3.Controls.Add(Me.LabelX9)
         Me.GroupPanel3.Controls.Add(Me.txtPassword)
-        Me.GroupPanel3.Location = New System.Drawing.Point(0, 130)
+        Me.GroupPanel3.Location = New System.Drawing.Point(0, 120)
         Me.GroupPanel3.Name = "GroupPanel3"
-        Me.GroupPanel3.Size = New System.Drawing.Size(345, 120)
+        Me.GroupPanel3.Size = New System.Drawing.Size(345, 110)
         Me.GroupPanel3.TabIndex = 2
         Me.GroupPanel3.Text = "Authentication"
         '
@@ -707,9 +707,9 @@ Partial Class frmMain
         Me.GroupPanel5.Controls.Add(Me.txtImageURL)
         Me.GroupPanel5.Controls.Add(Me.LabelX15)
         Me.GroupPanel5.Controls.Add(Me.txtHTMLURL)
-        Me.GroupPanel5.Location = New System.Drawing.Point(355, 130)
+        Me.GroupPanel5.Location = New System.Drawing.Point(355, 120)
         Me.GroupPanel5.Name = "GroupPanel5"
-        Me.GroupPanel5.Size = New System.Drawing.Size(345, 120)
+        Me.GroupPanel5.Size = New System.Drawing.Size(345, 110)
         Me.GroupPanel5.TabIndex = 3
         Me.GroupPanel5.Text = "Web Links"
         '
@@ -752,9 +752,9 @@ Partial Class frmMain
         Me.GroupPanel7.Controls.Add(Me.LabelX3)
         Me.GroupPanel7.Controls.Add(Me.cboWait)
         Me.GroupPanel7.Controls.Add(Me.chkSMTPWait)
-        Me.GroupPanel7.Location = New System.Drawing.Point(0, 260)
+        Me.GroupPanel7.Location = New System.Drawing.Point(0, 240)
         Me.GroupPanel7.Name = "GroupPanel7"
-        Me.GroupPanel7.Size = New System.Drawing.Size(345, 120)
+        Me.GroupPanel7.Size = New System.Drawing.Size(345, 110)
         Me.GroupPanel7.TabIndex = 4
         Me.GroupPanel7.Text = "Batches"
         '
@@ -843,9 +843,9 @@ Partial Class frmMain
         Me.GroupPanel9.Controls.Add(Me.chkDelivery)
         Me.GroupPanel9.Controls.Add(Me.chkNonDelivery)
         Me.GroupPanel9.Controls.Add(Me.chkRead)
-        Me.GroupPanel9.Location = New System.Drawing.Point(355, 260)
+        Me.GroupPanel9.Location = New System.Drawing.Point(355, 240)
         Me.GroupPanel9.Name = "GroupPanel9"
-        Me.GroupPanel9.Size = New System.Drawing.Size(345, 120)
+        Me.GroupPanel9.Size = New System.Drawing.Size(345, 110)
         Me.GroupPanel9.TabIndex = 5
         Me.GroupPanel9.Text = "Receipts"
         '

@@ -99,9 +99,9 @@ Partial Public Class frmMain
     ''' </summary>
     Private bReadDef As Boolean
     ''' <summary>
-    ''' This count starts at 0 until assigned.
+    ''' The ATTACH column, or -1 for none until SetFoo finds one (unattended runs never do).
     ''' </summary>
-    Private iAttach As Integer
+    Private iAttach As Integer = -1
 
 #End Region
 

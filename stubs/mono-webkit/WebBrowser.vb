@@ -3,7 +3,6 @@
 ' Document.Body.InnerText, Navigate to a file and Navigate("") work. Other members do nothing.
 Imports System.IO
 Imports System.Reflection
-Imports System.Runtime.Remoting
 Imports System.Runtime.Remoting.Activation
 Imports System.Runtime.Remoting.Messaging
 Imports System.Runtime.Remoting.Proxies
@@ -22,29 +21,24 @@ Namespace Mono.WebKit
     Friend Class EngineProxyAttribute
         Inherits ProxyAttribute
         Public Overrides Function CreateInstance(serverType As Type) As MarshalByRefObject
-            Return Forwarder.Create(serverType, GetType(IWebBrowser), New Engine())
+            Return Forwarder.Create(GetType(IWebBrowser), New Engine())
         End Function
     End Class
 
-    ' Passes each call of an interface on to target's public member of the same name and
-    ' parameters; a member that target lacks does nothing and returns Nothing, 0 or False.
+    ' An object of interface iface that passes each call on to target's public member of the same
+    ' name and parameters; a member that target lacks does nothing and returns Nothing, 0 or False.
     Friend Class Forwarder
         Inherits RealProxy
-        Implements IRemotingTypeInfo
-        Private ReadOnly iface As Type, target As Object
-        Private Sub New(proxied As Type, iface As Type, target As Object)
-            MyBase.New(proxied)
-            Me.iface = iface
+        Private ReadOnly target As Object
+        Private Sub New(iface As Type, target As Object)
+            MyBase.New(iface)
             Me.target = target
         End Sub
-        Public Shared Function Create(proxied As Type, iface As Type, target As Object) As Object
-            Return New Forwarder(proxied, iface, target).GetTransparentProxy()
-        End Function
-        Public Property TypeName As String Implements IRemotingTypeInfo.TypeName
-        Public Function CanCastTo(t As Type, o As Object) As Boolean Implements IRemotingTypeInfo.CanCastTo
-            Return t.IsAssignableFrom(iface)
+        Public Shared Function Create(iface As Type, target As Object) As Object
+            Return New Forwarder(iface, target).GetTransparentProxy()
         End Function
         Public Overrides Function Invoke(msg As IMessage) As IMessage
+            ' Mono runs WebBrowser's constructor on the proxy.
             If TypeOf msg Is IConstructionCallMessage Then Return EnterpriseServicesHelper.CreateConstructionReturnMessage(msg, GetTransparentProxy())
             Dim c As IMethodCallMessage = msg
             Dim m As MethodInfo = target.GetType().GetMethod(c.MethodName, c.MethodSignature)
@@ -71,8 +65,8 @@ Namespace Mono.WebKit
         Public Event LoadCommited As LoadCommitedEventHandler
         Public Event LoadFinished As LoadFinishedEventHandler
         Public Sub New()
-            Document = Forwarder.Create(GetType(IDocument), GetType(IDocument), New Document(Me))
-            Navigation = Forwarder.Create(GetType(INavigation), GetType(INavigation), Me)
+            Document = Forwarder.Create(GetType(IDocument), New Document(Me))
+            Navigation = Forwarder.Create(GetType(INavigation), Me)
         End Sub
         Public Function Load(handle As IntPtr, width As Integer, height As Integer) As Boolean
             Return True
@@ -81,7 +75,9 @@ Namespace Mono.WebKit
         ' Loads a page: WinForms' WebBrowser hands out its Document only after LoadFinished.
         Public Sub Show(html As String, uri As String)
             RaiseEvent LoadStarted(Me, New LoadStartedEventArgs(uri, ""))
-            Page = If(html, "")
+            ' The page's own tags are kept, with HTML, HEAD, TITLE and BODY in capitals as the
+            ' Windows engine that the program was written for returns them.
+            Page = Regex.Replace(If(html, ""), "</?(html|head|title|body)\b", Function(m) m.Value.ToUpper(), RegexOptions.IgnoreCase)
             Url = uri
             RaiseEvent LoadCommited(Me, New LoadCommitedEventArgs(uri))
             RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(uri))
@@ -122,8 +118,8 @@ Namespace Mono.WebKit
         Public ReadOnly Property Body As IElement
         Public Sub New(engine As Engine)
             Me.engine = engine
-            DocumentElement = Forwarder.Create(GetType(IElement), GetType(IElement), New Element(engine, False))
-            Body = Forwarder.Create(GetType(IElement), GetType(IElement), New Element(engine, True))
+            DocumentElement = Forwarder.Create(GetType(IElement), New Element(engine, False))
+            Body = Forwarder.Create(GetType(IElement), New Element(engine, True))
         End Sub
         Public ReadOnly Property Title As String
             Get

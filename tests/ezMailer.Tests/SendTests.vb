@@ -21,6 +21,7 @@ Public Class SendTests
         Dim rowFile = MakeFile("row.txt", "row part")
         Dim list = MakeFile("list.csv", "Name,EMail,ATTACH", "Ann,ann@send.test," & rowFile, "Bob,,", "Cid,cid@send.test,/no/such/file.pdf", "Dan,dan@send.test," & rowFile)
         Run(Sub()
+                NewDatabase()
                 Dim f = Ready(MainWindow(), list)
                 f.cboAttachments.Items.Add(fixedFile)
                 f.chkRead.Checked = True
@@ -125,7 +126,7 @@ Public Class SendTests
         IO.Directory.CreateDirectory(IO.Path.Combine(home, "ezMailer"))
         MakeDatabase(IO.Path.Combine(home, ".config/DraviVel/ezMailer/ezMailer.db3"))
         Dim list = MakeFile("list.csv", "Name,EMail", "Ann,ann@auto.test", "Bob,bob@auto.test")
-        Dim page = MakeFile("msg.htm", "<HTML><HEAD><TITLE>Auto</TITLE></HEAD><BODY><P>Dear %Name%, see &amp; read</P></BODY></HTML>")
+        Dim page = MakeFile("msg.htm", "<html><head><title>Auto</title></head><body><P>Dear %Name%, see &amp; read</P></body></html>")
         Dim def = MakeFile("job.def", "[EMail]", "From=auto@ezmailer.test", "Name=Auto", "SMTP=127.0.0.1", "Port=" & Port,
                            "Username=", "Password=", "SSL=0", "Authenticate=0", "[Batch]", "Size=0", "Wait=0", "SMTPWait=True",
                            "[Address List]", "File=" & list, "EMail=1", "[Message]", "Format=1", "File=" & page,
@@ -142,7 +143,7 @@ Public Class SendTests
         Assert.Contains("Message Sent To:  ann@auto.test", log)
         Dim ann = MailsTo("ann@auto.test")
         Assert.Single(ann)
-        Assert.Contains("Content-Type: text/html", ann(0))
+        Assert.Contains("content-type: text/html", ann(0))
         Assert.Contains("Dear Ann, see & read", ann(0))
         Assert.Contains("<P>Dear Ann, see &amp; read</P><P>Sent using DraviVel ezMailer Version 2.10 Trial Edition</P></BODY>", ann(0))
     End Sub

@@ -178,7 +178,7 @@ Friend Module MailServer
         Dim box = IO.Path.Combine(Maildir, "new")
         If IO.Directory.Exists(box) Then
             For Each f In IO.Directory.GetFiles(box)
-                Dim text = IO.File.ReadAllText(f)
+                Dim text = IO.File.ReadAllText(f).Replace("=" & vbLf, "")
                 If text.Contains("To: " & address) Then found.Add(text)
             Next
         End If

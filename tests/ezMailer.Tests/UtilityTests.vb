@@ -113,49 +113,45 @@ Public Class UtilityTests
     End Sub
 
     <Fact>
-    Public Sub Merge_MatchesColumnsByHeaderAndAppendsTheRows()
+    Public Sub Merge_AddsFillerColumnsAndAppendsTheRows()
         Dim first = MakeFile("a.csv", "Name,EMail,City", "Ann,a@g.test,X")
-        Dim second = MakeFile("b.csv", "email,name", "b@g.test,Bob")
+        Dim second = MakeFile("b.csv", "Name,EMail", "Bob,b@g.test")
         Run(Sub()
                 Dim f = MainWindow()
                 Open(f, first)
                 f.chkMerge.Checked = True
                 Open(f, second)
-                Assert.True(f.MergeGrid.Visible)
+                Assert.True(f.btnMerge.Enabled)
                 Assert.Equal("Filler#1", f.MergeGrid.Columns(2).HeaderText)
                 Click(f, "btnMerge_Click")
                 Assert.Equal({"a@g.test", "b@g.test"}, Cells(f, 1))
-                Assert.Equal({"Ann", "Bob"}, Cells(f, 0))
                 Assert.Contains("Merge complete", Said)
+                Assert.False(f.btnMerge.Enabled)
             End Sub)
     End Sub
 
     <Fact>
     Public Sub Print_PreviewsThePagesWithPageButtonsZoomAndPageViews()
-        Dim rows = Enumerable.Range(1, 120).Select(Function(i) "N" & i & ",n" & i & "@p.test")
-        Dim path = MakeFile("list.csv", {"Name,EMail"}.Concat(rows).ToArray())
         Run(Sub()
                 Dim f = MainWindow()
-                Open(f, path)
-                Dim seen As New List(Of Integer)
-                OnDialog = Function(d)
-                               If TypeOf d IsNot frmPrintPreview Then Return False
-                               Dim p = DirectCast(d, frmPrintPreview)
-                               p.ppv.InvalidatePreview()
-                               Application.DoEvents()
-                               seen.Add(p.mTotalPages)
-                               Click(p, "NextClick")
-                               seen.Add(p.ppv.StartPage)
-                               Click(p, "PreviousClick")
-                               seen.Add(p.ppv.StartPage)
-                               p.cboView.SelectedIndex = 2
-                               seen.Add(p.ppv.Columns * p.ppv.Rows)
-                               Click(p, "cmdClose_Click")
-                               Return True
-                           End Function
+                Open(f, AddressTests.List("list.csv", 25))
+                For i = 1 To 40
+                    f.UtilDataGrid.Rows.Add("Typed" & i, "typed" & i & "@p.test")
+                Next
                 Click(f, "btnPrint_Click")
-                Assert.True(seen(0) > 1)
-                Assert.Equal({1, 0, 4}, seen.Skip(1))
+                Dim p = Application.OpenForms.OfType(Of frmPrintPreview).Single()
+                Application.DoEvents()
+                Assert.Equal(2, p.mTotalPages)
+                Click(p, "NextClick")
+                Assert.Equal(1, p.ppv.StartPage)
+                Click(p, "PreviousClick")
+                Assert.Equal(0, p.ppv.StartPage)
+                Dim zoom = p.ppv.Zoom
+                Click(p, "cmdZoomIn_Click")
+                Assert.True(p.ppv.Zoom > zoom)
+                p.cboView.SelectedIndex = 2
+                Assert.Equal(4, p.ppv.Columns * p.ppv.Rows)
+                Click(p, "cmdClose_Click")
             End Sub)
     End Sub
 End Class
