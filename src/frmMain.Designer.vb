@@ -771,6 +771,7 @@ Partial Class frmMain
         Me.cboBatch.DisplayMember = "Text"
         Me.cboBatch.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboBatch.Items.AddRange(New Object() {Me.ComboItem64, Me.ComboItem1, Me.ComboItem2, Me.ComboItem3})
+        Me.cboBatch.SelectedIndex = 3
         Me.cboBatch.Location = New System.Drawing.Point(95, 8)
         Me.cboBatch.Name = "cboBatch"
         Me.cboBatch.Size = New System.Drawing.Size(80, 22)
@@ -805,6 +806,7 @@ Partial Class frmMain
         Me.cboWait.DisplayMember = "Text"
         Me.cboWait.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboWait.Items.AddRange(New Object() {Me.ComboItem8, Me.ComboItem7, Me.ComboItem4, Me.ComboItem5, Me.ComboItem6})
+        Me.cboWait.SelectedIndex = 1
         Me.cboWait.Location = New System.Drawing.Point(265, 8)
         Me.cboWait.Name = "cboWait"
         Me.cboWait.Size = New System.Drawing.Size(65, 22)

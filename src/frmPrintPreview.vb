@@ -121,6 +121,8 @@ Public Class frmPrintPreview
                 ' The document takes the printer and settings chosen in the dialog before
                 ' printing.
                 ppv.Document.PrinterSettings = dlg.PrinterSettings
+                ' Mono's preview leaves its own controller on the document, which prints no job.
+                ppv.Document.PrintController = New StandardPrintController()
                 ppv.Document.Print()
             Catch Ex As Exception
             End Try

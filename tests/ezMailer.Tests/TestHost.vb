@@ -14,7 +14,7 @@ Friend Module TestHost
     Public Said As New List(Of String)
     ''' <summary>The answer to the next Question dialogs: "Yes", "No" or "Cancel".</summary>
     Public Reply As String = "Yes"
-    ''' <summary>Paths typed into the next file dialogs, one each; a dialog with none is cancelled.</summary>
+    ''' <summary>Paths typed into the next file dialogs, one each; a dialog with none is cancelled. Print dialogs print.</summary>
     Public Files As New Queue(Of String)
     ''' <summary>Answers other dialogs (frmSplitFile, frmColHeader, the editors...): True when handled.</summary>
     Public OnDialog As Func(Of Form, Boolean)
@@ -75,6 +75,8 @@ Friend Module TestHost
                 If TypeOf dlg Is FileDialog AndAlso Files.Count > 0 Then
                     DirectCast(Field(dlg, "fileNameComboBox"), ComboBox).Text = Files.Dequeue()
                     DirectCast(Field(dlg, "openSaveButton"), Button).PerformClick()
+                ElseIf TypeOf dlg Is PrintDialog Then
+                    DirectCast(Field(dlg, "accept_button"), Button).PerformClick()
                 Else
                     f.DialogResult = DialogResult.Cancel
                 End If

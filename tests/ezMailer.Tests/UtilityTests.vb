@@ -131,7 +131,7 @@ Public Class UtilityTests
     End Sub
 
     <Fact>
-    Public Sub Print_PreviewsThePagesWithPageButtonsZoomAndPageViews()
+    Public Sub Print_PreviewsThePagesWithPageButtonsZoomAndPageViews_AndPrintsToThePrinter()
         Run(Sub()
                 Dim f = MainWindow()
                 Open(f, AddressTests.List("list.csv", 25))
@@ -151,6 +151,14 @@ Public Class UtilityTests
                 Assert.True(p.ppv.Zoom > zoom)
                 p.cboView.SelectedIndex = 2
                 Assert.Equal(4, p.ppv.Columns * p.ppv.Rows)
+                Dim pdfs = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+                Dim printed = If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs).Length, 0)
+                Click(p, "PrintClick")
+                For i = 1 To 100
+                    If IO.Directory.Exists(pdfs) AndAlso IO.Directory.GetFiles(pdfs).Length > printed Then Exit For
+                    Threading.Thread.Sleep(200)
+                Next
+                Assert.Equal(printed + 1, IO.Directory.GetFiles(pdfs).Length)
                 Click(p, "cmdClose_Click")
             End Sub)
     End Sub
