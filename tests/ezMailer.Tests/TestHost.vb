@@ -174,8 +174,12 @@ Friend Module MailServer
         Next
     End Sub
 
-    ''' <summary>The messages received for an address.</summary>
-    Public Function MailsTo(address As String) As List(Of String)
+    ''' <summary>The messages received for an address; with wait, once at least one has come (10 s at most).</summary>
+    Public Function MailsTo(address As String, Optional wait As Boolean = False) As List(Of String)
+        For i = 1 To 50
+            If Not wait OrElse MailsTo(address).Count > 0 Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
         Dim found As New List(Of String)
         Dim box = IO.Path.Combine(Maildir, "new")
         If IO.Directory.Exists(box) Then
