@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 Namespace LiveSwitch.TextControl
 
     Public Enum FontSize

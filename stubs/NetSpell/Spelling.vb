@@ -1,7 +1,6 @@
 ' Stand-in for NetSpell's spell checker component: SpellCheck goes through the words of Text and,
 ' for each word the dictionary does not know, asks in a dialog whether to replace it with a
 ' suggestion, ignore it, delete it or stop, and tells the caller through ReplacedWord / DeletedWord.
-Imports System.Text.RegularExpressions
 Imports NetSpell.SpellChecker.Dictionary
 
 Namespace NetSpell.SpellChecker

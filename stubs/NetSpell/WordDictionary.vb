@@ -1,6 +1,5 @@
 ' Stand-in for NetSpell's word dictionary component: DictionaryFile names a Hunspell .dic beside the
 ' program (its .aff has the same name), loaded with WeCantSpell.Hunspell.
-Imports System.IO
 Imports WeCantSpell.Hunspell
 
 Namespace NetSpell.SpellChecker.Dictionary

@@ -1,13 +1,10 @@
 ' Stand-in for the mono-webkit browser engine that Mono's System.Windows.Forms.WebBrowser loads
 ' when MONO_BROWSER_ENGINE=webkit. It renders nothing: it keeps one page as text, so DocumentText,
 ' Document.Body.InnerText, Navigate to a file and Navigate("") work. Other members do nothing.
-Imports System.IO
-Imports System.Reflection
 Imports System.Runtime.Remoting.Activation
 Imports System.Runtime.Remoting.Messaging
 Imports System.Runtime.Remoting.Proxies
 Imports System.Runtime.Remoting.Services
-Imports System.Text.RegularExpressions
 
 Namespace Mono.WebKit
     ' Mono creates this class by name and casts it to IWebBrowser. VB cannot declare that

@@ -1,5 +1,3 @@
-Imports System.Reflection
-Imports System.Threading
 Imports ezMailer
 Imports System.Data.SQLite
 
@@ -23,8 +21,8 @@ Friend Module TestHost
     Public Sub Run(body As Action)
         SyncLock Said
             If host Is Nothing Then
-                Dim ready As New ManualResetEvent(False)
-                Dim t As New Thread(Sub()
+                Dim ready As New Threading.ManualResetEvent(False)
+                Dim t As New Threading.Thread(Sub()
                                         host = New Control()
                                         host.CreateControl()
                                         Dim tm As New System.Windows.Forms.Timer With {.Interval = 150}
@@ -33,7 +31,7 @@ Friend Module TestHost
                                         ready.Set()
                                         Application.Run()
                                     End Sub)
-                t.SetApartmentState(ApartmentState.STA)
+                t.SetApartmentState(Threading.ApartmentState.STA)
                 t.IsBackground = True
                 t.Start()
                 ready.WaitOne()
