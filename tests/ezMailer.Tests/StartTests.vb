@@ -3,6 +3,36 @@ Imports ezMailer
 ''' <summary>Start and window: the main window as Main opens it, its state kept in the database, themes.</summary>
 Public Class StartTests
     <Fact>
+    Public Sub Main_OpensTheDatabaseShowsTheTrialSplashThenTheTrialWindow()
+        Dim config = IO.Path.Combine(IO.Path.GetTempPath(), "config" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(config, "DraviVel/ezMailer"))
+        MakeDatabase(IO.Path.Combine(config, "DraviVel/ezMailer/ezMailer.db3"))
+        Run(Sub()
+                MainWindow().Close()
+                Global.ezMailer.My.MyProject.Forms.frmMain = Nothing
+                MainModule.cnl.Close()
+                Dim trial As New List(Of String)
+                OnDialog = Function(d)
+                               If TypeOf d Is frmSplash AndAlso Not trial.Contains("splash") AndAlso DirectCast(d, frmSplash).lblTrial.Visible Then
+                                   trial.Add("splash") : Calls(d, "OnActivated", EventArgs.Empty) ' as a window manager activates it
+                               End If
+                               If TypeOf d Is frmMain AndAlso Not trial.Contains("window") AndAlso DirectCast(d, frmMain).lblTrial.Visible Then
+                                   trial.Add("window") : d.Close()
+                               End If
+                               Return False
+                           End Function
+                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
+                Try
+                    MainModule.Main({})
+                Finally
+                    Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Nothing)
+                End Try
+                Assert.Equal({"splash", "window"}, trial.Distinct())
+                Assert.Contains(config, MainModule.cnl.ConnectionString)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub WindowPlaceSizeStateFolderAndTheme_SavedOnClose_RestoredAtNextStart()
         Run(Sub()
                 NewDatabase()
