@@ -113,18 +113,24 @@ Public Class UtilityTests
     End Sub
 
     <Fact>
-    Public Sub Merge_AddsFillerColumnsAndAppendsTheRows()
-        Dim first = MakeFile("a.csv", "Name,EMail,City", "Ann,a@g.test,X")
-        Dim second = MakeFile("b.csv", "Name,EMail", "Bob,b@g.test")
+    Public Sub Merge_AddsFillerColumnsDeletesAColumnAndAppendsTheRows()
+        Dim first = MakeFile("a.csv", "Name,EMail,City,Zip", "Ann,a@g.test,X,1")
+        Dim second = MakeFile("b.csv", "Name,EMail,Note", "Bob,b@g.test,not merged")
         Run(Sub()
                 Dim f = MainWindow()
                 Open(f, first)
                 f.chkMerge.Checked = True
                 Open(f, second)
                 Assert.True(f.btnMerge.Enabled)
+                Assert.Equal("Filler#1", f.MergeGrid.Columns(3).HeaderText)
+                Dim cell = f.MergeGrid.GetCellDisplayRectangle(2, -1, False)
+                Click(f, "MergeGrid_MouseDown", New MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0))
+                Click(f, "cmMerge_Clicked", New ToolStripItemClickedEventArgs(f.cmMerge.Items(0)))
+                f.cmMerge.Close()
                 Assert.Equal("Filler#1", f.MergeGrid.Columns(2).HeaderText)
                 Click(f, "btnMerge_Click")
                 Assert.Equal({"a@g.test", "b@g.test"}, Cells(f, 1))
+                Assert.Equal({"X", Nothing}, Cells(f, 2))
                 Assert.Contains("Merge complete", Said)
                 Assert.False(f.btnMerge.Enabled)
             End Sub)
