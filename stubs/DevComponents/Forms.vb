@@ -143,12 +143,6 @@ Namespace DevComponents.DotNetBar
 
     Public Class TabStripTabChangedEventArgs
         Inherits EventArgs
-        Public ReadOnly OldTab, NewTab As TabItem
-
-        Public Sub New(oldTab As TabItem, newTab As TabItem)
-            Me.OldTab = oldTab
-            Me.NewTab = newTab
-        End Sub
     End Class
 
     ''' <summary>A tab: its page of the TabControl shows the AttachedControl (a TabControlPanel).</summary>
@@ -216,7 +210,6 @@ Namespace DevComponents.DotNetBar
     Public Class TabControl
         Inherits System.Windows.Forms.TabControl
         Public ReadOnly Tabs As New TabItemCollection(Me)
-        Private lastTab As TabItem
         Public Event SelectedTabChanged As EventHandler(Of TabStripTabChangedEventArgs)
 
         Public Property SelectedTabIndex As Integer
@@ -239,9 +232,7 @@ Namespace DevComponents.DotNetBar
 
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            Dim newTab = SelectedTab
-            RaiseEvent SelectedTabChanged(Me, New TabStripTabChangedEventArgs(lastTab, newTab))
-            lastTab = newTab
+            RaiseEvent SelectedTabChanged(Me, New TabStripTabChangedEventArgs)
         End Sub
 
         Protected Overrides Function CreateControlsInstance() As Control.ControlCollection

@@ -1,5 +1,3 @@
-Imports ezMailer
-
 ''' <summary>The Addresses tab: open a list, the grid menu, close and Next.</summary>
 Public Class AddressTests
     Friend Shared Function List(name As String, count As Integer, Optional sep As String = ",") As String

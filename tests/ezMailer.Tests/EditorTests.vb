@@ -1,4 +1,3 @@
-Imports ezMailer
 Imports ezMailer.Tests.MessageTests
 
 ''' <summary>The HTML editor (frmEditor with frmIMG, frmTable, frmHTML), the spell check and the text editor.</summary>

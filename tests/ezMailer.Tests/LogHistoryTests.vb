@@ -1,5 +1,3 @@
-Imports ezMailer
-
 ''' <summary>The Log and History tabs: save, error rows, clear, print.</summary>
 Public Class LogHistoryTests
     Private Shared Function WithLog(f As frmMain) As frmMain

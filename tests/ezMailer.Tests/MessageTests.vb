@@ -1,5 +1,3 @@
-Imports ezMailer
-
 ''' <summary>The Message tab: new, open, edit and preview, attachments, close and Next.</summary>
 Public Class MessageTests
     Private Shared ReadOnly seen As New HashSet(Of Form)

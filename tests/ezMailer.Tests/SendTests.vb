@@ -1,5 +1,3 @@
-Imports ezMailer
-
 ''' <summary>The Send tab: a run, pause / resume / stop, definitions and the unattended start.</summary>
 Public Class SendTests
     ''' <summary>A window with a list, a text message and this machine's SMTP server, ready to Start.</summary>

@@ -1,5 +1,3 @@
-Imports ezMailer
-
 ''' <summary>The Settings tab: checks, profiles in the database, the test message and Next.</summary>
 Public Class SettingsTests
     <Fact>

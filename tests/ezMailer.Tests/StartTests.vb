@@ -1,5 +1,3 @@
-Imports ezMailer
-
 ''' <summary>Start and window: the main window as Main opens it, its state kept in the database, themes.</summary>
 Public Class StartTests
     <Fact>

@@ -1,4 +1,3 @@
-Imports ezMailer
 Imports System.Data.SQLite
 
 ''' <summary>

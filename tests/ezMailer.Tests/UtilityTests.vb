@@ -1,5 +1,3 @@
-Imports ezMailer
-
 ''' <summary>The Utilities tab: open, save, close, filter, split, column menu, merge, print.</summary>
 Public Class UtilityTests
     Private Shared Sub Open(f As frmMain, path As String, Optional header As Boolean = True)
