@@ -49,6 +49,7 @@ Module MainModule
         If File.Exists(appPath & "\ezMailer.db3") Then
             cnl.ConnectionString = "Data Source=" & appPath & "\ezMailer.db3;"
             cnl.Open()
+            FixSettingsTable()
         Else
             MsgBox("ezMailer.db3 database not found!" & vbCrLf & "Please re-install ezMailer")
             End
@@ -254,8 +255,8 @@ Module MainModule
     End Sub
     Public Sub LogError(ByVal sMsg As String)
 
-        ' Writes only in interactive mode. Any write failure is swallowed.
-        If gbAuto = False Then
+        ' Writes only in unattended mode, where Main has opened sw. Any write failure is swallowed.
+        If gbAuto = True Then
             Try
                 sw.WriteLine("ERROR:  " & sMsg)
             Catch

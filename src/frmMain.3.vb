@@ -308,7 +308,7 @@ Partial Public Class frmMain
 
                 For col = 0 To DataGrid.Columns.Count - 1
 
-                    If DataGrid.Rows(row).Cells(col).Value.ToString().IndexOf("@") <> -1 Then
+                    If ("" & DataGrid.Rows(row).Cells(col).Value).IndexOf("@") <> -1 Then
                         giEmail = col
                         Exit For
                     Else

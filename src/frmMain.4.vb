@@ -409,8 +409,12 @@ Partial Public Class frmMain
                 End If
 
                 ' Pause and Stop are checked between rows only, so the current message always
-                ' finishes first. Pause keeps iRow for the resume. Stop has already set iRow to 0.
-                If gbPaused = True Then Exit For
+                ' finishes first. Pause sets iRow to the row after this one for the resume. Stop
+                ' has already set iRow to 0.
+                If gbPaused = True Then
+                    iRow = iGridRow + 1
+                    Exit For
+                End If
                 If bStop Then
                     bStop = False
                     Exit For

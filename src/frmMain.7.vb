@@ -417,6 +417,7 @@ Partial Public Class frmMain
                             Exit For
                         End If
                     Next c
+                    bNew = False
                 End If
                 ' Without the bNew conversion, iIndex is used directly as a list position, and it
                 ' defaults to the first entry.

@@ -94,6 +94,14 @@ Partial Public Class frmMain
 
     End Sub
 
+    Private Sub txtImageURL_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtImageURL.TextChanged
+        gsImageURL = txtImageURL.Text
+    End Sub
+
+    Private Sub txtHTMLURL_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHTMLURL.TextChanged
+        gsHTMLGuide = txtHTMLURL.Text
+    End Sub
+
     Private Sub ButtonItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem2.Click
         If gsLastDir = "" Then
             oSD.InitialDirectory = gsMyDocuments

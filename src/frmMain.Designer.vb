@@ -201,6 +201,7 @@ Partial Class frmMain
         Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem()
         Me.cmMerge = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ToolStripMenuItem9 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem10 = New System.Windows.Forms.ToolStripMenuItem()
         Me.BalloonTip1 = New DevComponents.DotNetBar.BalloonTip()
         Me.StyleManager1 = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.NotifyIcon = New System.Windows.Forms.NotifyIcon(Me.components)
@@ -1703,15 +1704,21 @@ Partial Class frmMain
         '
         'cmMerge
         '
-        Me.cmMerge.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem9})
+        Me.cmMerge.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem9, Me.ToolStripMenuItem10})
         Me.cmMerge.Name = "cmMerge"
-        Me.cmMerge.Size = New System.Drawing.Size(155, 26)
+        Me.cmMerge.Size = New System.Drawing.Size(155, 48)
         '
         'ToolStripMenuItem9
         '
         Me.ToolStripMenuItem9.Name = "ToolStripMenuItem9"
         Me.ToolStripMenuItem9.Size = New System.Drawing.Size(154, 22)
         Me.ToolStripMenuItem9.Text = "Delete Column"
+        '
+        'ToolStripMenuItem10
+        '
+        Me.ToolStripMenuItem10.Name = "ToolStripMenuItem10"
+        Me.ToolStripMenuItem10.Size = New System.Drawing.Size(154, 22)
+        Me.ToolStripMenuItem10.Text = "Merge Lists"
         '
         'NotifyIcon
         '
@@ -1733,7 +1740,7 @@ Partial Class frmMain
         Me.Icon = Global.ezMailer.My.Resources.Resources.E_mail
         Me.MinimumSize = New System.Drawing.Size(900, 600)
         Me.Name = "frmMain"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "ezMailer"
         Me.TitleText = "<b><font size=""+6""><i>ez</i><font color=""#B02B2C"">Mailer</font></font></b>"
         CType(Me.DataGrid, System.ComponentModel.ISupportInitialize).EndInit()
@@ -1786,6 +1793,7 @@ Partial Class frmMain
     End Sub
 
     Friend WithEvents TabControl1 As DevComponents.DotNetBar.TabControl
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tpSend As DevComponents.DotNetBar.TabControlPanel
     Friend WithEvents GroupPanel4 As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents tabSend As DevComponents.DotNetBar.TabItem

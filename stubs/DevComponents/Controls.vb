@@ -171,6 +171,12 @@ Namespace DevComponents.DotNetBar.Controls
             AddHandler ButtonCustom.B.Click, Sub() RaiseEvent ButtonCustomClick(Me, EventArgs.Empty)
             AddHandler ButtonCustom2.B.Click, Sub() RaiseEvent ButtonCustom2Click(Me, EventArgs.Empty)
         End Sub
+
+        ''' <summary>A menu strip set by the program replaces Mono's own text box menu, which would open instead.</summary>
+        Protected Overrides Sub OnContextMenuStripChanged(e As EventArgs)
+            If ContextMenuStrip IsNot Nothing Then ContextMenu = Nothing
+            MyBase.OnContextMenuStripChanged(e)
+        End Sub
     End Class
 
     ''' <summary>A check box; with CheckBoxStyle RadioButton it is a radio button among its sibling CheckBoxX radios.</summary>

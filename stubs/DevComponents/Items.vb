@@ -296,14 +296,8 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
+        ''' <summary>Kept, not passed on: under Mono a drop-down list whose ItemHeight was set draws its rows blank.</summary>
         Public Property ItemHeight As Integer
-            Get
-                Return Combo.ItemHeight
-            End Get
-            Set(value As Integer)
-                Combo.ItemHeight = value
-            End Set
-        End Property
 
         Public Property FontCombo As Boolean
             Get

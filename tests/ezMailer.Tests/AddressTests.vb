@@ -25,6 +25,8 @@ Public Class AddressTests
                 Open(f, List("list.txt", 2, vbTab))
                 Assert.Equal("2", f.txtRecords.Text)
                 Assert.Equal("EMail", f.DataGrid.Columns(1).HeaderText)
+                Open(f, MakeFile("none.csv", "Name,City", "Ann,Paris"))
+                Assert.Contains(Said, Function(s) s.StartsWith("Could not find e-mail address column!"))
             End Sub)
     End Sub
 

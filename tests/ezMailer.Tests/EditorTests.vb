@@ -105,6 +105,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub HtmlSource_SaveReplacesThePage_CancelAsksAndNoKeepsIt()
+        Dim guide = New Uri(MakeFile("guide.htm", "<html><body>Guide page</body></html>")).AbsoluteUri
         Run(Sub()
                 Dim pages As New List(Of String)
                 Dim round = 0
@@ -117,10 +118,13 @@ Public Class EditorTests
                         Reply = "No"
                         ed.Close()
                     End Sub)
+                f.txtHTMLURL.Text = guide
                 Dim editor = OnDialog
                 OnDialog = Function(d) editor(d) OrElse Once(Of frmHTML)(d,
                     Sub(h)
                         pages.Add(h.RTB.Text)
+                        Click(h, "btnGuide_Click")
+                        Assert.Contains("Guide page", h.WB.DocumentText)
                         h.cboFont.SelectedIndex = 0
                         h.cboSize.SelectedIndex = 5
                         Assert.Equal({h.cboFont.SelectedItem.ToString(), h.cboSize.SelectedItem.ToString()}, {h.RTB.Font.Name, CStr(h.RTB.Font.Size)})
@@ -194,6 +198,7 @@ Public Class EditorTests
                 OnDialog = Function(d) Once(Of frmTextEditor)(d,
                     Sub(te)
                         Dim box = te.txtEditor
+                        Assert.Null(box.ContextMenu)
                         box.SelectedText = "Dear "
                         Click(te, "cmFields_ItemClicked", New ToolStripItemClickedEventArgs(Item(te.cmFields.Items, "%Name%")))
                         Assert.Equal("Dear %Name%", box.Text)

@@ -44,7 +44,8 @@ Public Class SendTests
 
     <Fact>
     Public Sub PauseKeepsThePlaceForResume_StopStartsOver()
-        Dim list = MakeFile("list.csv", "Name,EMail", "Ann,ann@pause.test", "Bob,bob@pause.test", "Cid,cid@pause.test")
+        Dim file = MakeFile("row.txt", "row part")
+        Dim list = MakeFile("list.csv", "Name,EMail,ATTACH", "Ann,ann@pause.test,/no/such/file.pdf", "Bob,bob@pause.test," & file, "Cid,cid@pause.test," & file, "Dan,dan@pause.test," & file)
         Run(Sub()
                 Dim f = Ready(MainWindow(), list)
                 Dim press = Sub(handler As String)
@@ -57,14 +58,15 @@ Public Class SendTests
                             End Sub
                 press("cmdPause_Click")
                 Click(f, "cmdStart_Click")
-                Assert.Equal(1, f.iRow)
-                Assert.Single(MailsTo("ann@pause.test", wait:=True))
-                Assert.Empty(MailsTo("bob@pause.test"))
+                Assert.Equal(2, f.iRow)
+                Assert.Single(MailsTo("bob@pause.test", wait:=True))
+                Assert.Empty(MailsTo("cid@pause.test"))
                 press("cmdStop_Click")
                 Click(f, "cmdStart_Click")
                 Assert.Equal(0, f.iRow)
-                Assert.Single(MailsTo("bob@pause.test", wait:=True))
-                Assert.Empty(MailsTo("cid@pause.test"))
+                Assert.Single(MailsTo("cid@pause.test", wait:=True))
+                Assert.Single(MailsTo("bob@pause.test"))
+                Assert.Empty(MailsTo("ann@pause.test").Concat(MailsTo("dan@pause.test")))
             End Sub)
     End Sub
 
@@ -129,14 +131,20 @@ Public Class SendTests
                            "Username=", "Password=", "SSL=0", "Authenticate=0", "[Batch]", "Size=0", "Wait=0", "SMTPWait=True",
                            "[Address List]", "File=" & list, "EMail=1", "[Message]", "Format=1", "File=" & page,
                            "Subject=""Auto""", "Attachments=", "Delivery=False", "NonDelivery=False", "Read=False")
-        Dim psi As New ProcessStartInfo("mono", """" & IO.Path.Combine(Bin, "ezMailer.exe") & """ """ & def & """") With {.UseShellExecute = False}
-        psi.EnvironmentVariables("HOME") = home
-        Using p = Process.Start(psi)
-            Assert.True(p.WaitForExit(180000))
-        End Using
-        Dim logs = IO.Directory.GetFiles(IO.Path.Combine(home, "ezMailer"), "ezMailer*.log")
-        Assert.Single(logs)
-        Dim log = IO.File.ReadAllText(logs(0))
+        Dim unattended = Function(file As String) As String
+                             Dim psi As New ProcessStartInfo("mono", """" & IO.Path.Combine(Bin, "ezMailer.exe") & """ """ & file & """") With {.UseShellExecute = False}
+                             psi.EnvironmentVariables("HOME") = home
+                             Using p = Process.Start(psi)
+                                 Assert.True(p.WaitForExit(180000))
+                             End Using
+                             Dim logs = IO.Directory.GetFiles(IO.Path.Combine(home, "ezMailer"), "ezMailer*.log")
+                             Assert.Single(logs)
+                             Dim text = IO.File.ReadAllText(logs(0))
+                             IO.File.Delete(logs(0))
+                             Return text
+                         End Function
+        Assert.Contains("missing.def Not Found!", unattended(def & ".missing.def"))
+        Dim log = unattended(def)
         Assert.Contains("Finished - 2 Emails sent.", log)
         Assert.Contains("Message Sent To:  ann@auto.test", log)
         Dim ann = MailsTo("ann@auto.test")

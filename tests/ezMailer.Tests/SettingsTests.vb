@@ -66,9 +66,22 @@ Public Class SettingsTests
                 Assert.Equal("smtp2.ezmailer.test", f.txtSMTP.Text)
                 Assert.Equal(1, f.cboSettings.Items.Count)
 
-                Click(f, "btnDeleteSet_Click")
+                For Each name In {"Home", "Work"}
+                    f.radNewSettings.Checked = True
+                    f.txtSetName.Text = name
+                    Click(f, "btnSaveSettings_Click")
+                Next
+                f.cboSettings.SelectedIndex = 2
+                f.txtSMTP.Text = "work.ezmailer.test"
+                Click(f, "btnSaveSettings_Click")
+                Assert.Equal("Work", f.cboSettings.Text)
+                Assert.Equal("work.ezmailer.test", f.txtSMTP.Text)
+
+                For Each remaining In {2, 1, 0}
+                    Click(f, "btnDeleteSet_Click")
+                    Assert.Equal(remaining, f.cboSettings.Items.Count)
+                Next
                 Assert.Contains("Deleted...", Said)
-                Assert.Equal(0, f.cboSettings.Items.Count)
             End Sub)
     End Sub
 

@@ -5,6 +5,12 @@ Public Class StartTests
         Dim config = IO.Path.Combine(IO.Path.GetTempPath(), "config" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(IO.Path.Combine(config, "DraviVel/ezMailer"))
         MakeDatabase(IO.Path.Combine(config, "DraviVel/ezMailer/ezMailer.db3"))
+        Using old As New System.Data.SQLite.SQLiteConnection("Data Source=" & IO.Path.Combine(config, "DraviVel/ezMailer/ezMailer.db3"))
+            old.Open()
+            Using cmd As New System.Data.SQLite.SQLiteCommand("ALTER TABLE Settings DROP COLUMN Delivery; ALTER TABLE Settings DROP COLUMN NonDelivery; ALTER TABLE Settings DROP COLUMN Read", old)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
         Run(Sub()
                 MainWindow().Close()
                 Global.ezMailer.My.MyProject.Forms.frmMain = Nothing
@@ -27,6 +33,9 @@ Public Class StartTests
                 End Try
                 Assert.Equal({"splash", "window"}, trial.Distinct())
                 Assert.Contains(config, MainModule.cnl.ConnectionString)
+                Using cmd As New System.Data.SQLite.SQLiteCommand("SELECT count(Delivery + NonDelivery + Read) FROM Settings", MainModule.cnl)
+                    Assert.Equal(0L, cmd.ExecuteScalar())
+                End Using
             End Sub)
     End Sub
 
@@ -53,6 +62,9 @@ Public Class StartTests
                 MainModule.SaveWinState(0)
                 Calls(GetType(MainModule), "ReadINI")
                 Assert.Equal(FormWindowState.Maximized, g.WindowState)
+                g.WindowState = FormWindowState.Normal
+                g.Show()
+                Assert.Equal(New Drawing.Point(40, 30), g.Location)
             End Sub)
     End Sub
 End Class

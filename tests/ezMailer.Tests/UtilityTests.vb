@@ -126,7 +126,7 @@ Public Class UtilityTests
                 Click(f, "cmMerge_Clicked", New ToolStripItemClickedEventArgs(f.cmMerge.Items(0)))
                 f.cmMerge.Close()
                 Assert.Equal("Filler#1", f.MergeGrid.Columns(2).HeaderText)
-                Click(f, "btnMerge_Click")
+                Click(f, "cmMerge_Clicked", New ToolStripItemClickedEventArgs(f.cmMerge.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Merge Lists")))
                 Assert.Equal({"a@g.test", "b@g.test"}, Cells(f, 1))
                 Assert.Equal({"X", Nothing}, Cells(f, 2))
                 Assert.Contains("Merge complete", Said)
