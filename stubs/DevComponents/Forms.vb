@@ -41,7 +41,13 @@ Namespace DevComponents.DotNetBar.Metro
             End Set
         End Property
 
+        ''' <summary>
+        ''' A form shown with Show beside a running dialog (the print preview) gets a context of its own: under Mono it
+        ''' would share the dialog's, left empty by any earlier dialog, and Mono then hands the focus back to the dialog
+        ''' each time the form is activated, which closes its drop-down lists as soon as they open.
+        ''' </summary>
         Protected Overrides Sub OnLoad(e As EventArgs)
+            If Not Modal Then GetType(Form).GetField("context", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.SetValue(Me, New ApplicationContext())
             MyBase.OnLoad(e)
             If StyleManager.MetroColorGeneratorParameters IsNot Nothing Then ApplyTheme(StyleManager.MetroColorGeneratorParameters)
         End Sub

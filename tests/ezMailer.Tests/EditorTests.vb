@@ -198,7 +198,10 @@ Public Class EditorTests
                 OnDialog = Function(d) Once(Of frmTextEditor)(d,
                     Sub(te)
                         Dim box = te.txtEditor
-                        Assert.Null(box.ContextMenu)
+                        Assert.Null(Field(box, "context_menu")) ' else Mono's own text box menu opens, and waits
+                        Calls(box, "WndProc", Message.Create(box.Handle, &H7B, box.Handle, New IntPtr((20 << 16) Or 20))) ' WM_CONTEXTMENU, a right-click
+                        Assert.True(te.cmFields.Visible)
+                        te.cmFields.Close()
                         box.SelectedText = "Dear "
                         Click(te, "cmFields_ItemClicked", New ToolStripItemClickedEventArgs(Item(te.cmFields.Items, "%Name%")))
                         Assert.Equal("Dear %Name%", box.Text)
