@@ -128,7 +128,7 @@ Friend Module TestHost
     Public Function MainWindow() As frmMain
         Global.ezMailer.My.MyProject.Forms.frmMain = Nothing
         gbAuto = False : gbAutoError = True : gbPaused = False : giEmail = 0 : gsLastDir = ""
-        gsMyDocuments = IO.Path.GetTempPath()
+        gsMyDocuments = IO.Path.GetDirectoryName(MakeFile("_")) ' a folder of its own: Mono's file dialog can hang listing a busy /tmp
         Said.Clear() : Files.Clear() : Reply = "Yes" : OnDialog = Nothing
         If MainModule.cnl.State <> ConnectionState.Open Then NewDatabase()
         Dim f = Global.ezMailer.My.MyProject.Forms.frmMain
