@@ -275,13 +275,15 @@ Module MainModule
     Public Sub MyHandler(ByVal sender As Object, ByVal args As UnhandledExceptionEventArgs)
         Dim ex As Exception = CType(args.ExceptionObject, Exception)
         LogError("Internal Error: " & ex.Message)
-        sw.Close()
+        If sw IsNot Nothing Then sw.Close()
     End Sub
     Public Sub CloseLog(Optional ByVal sMsg As String = "")
         If sMsg <> "" Then
             WriteToLog(sMsg)
         End If
-        sw.Close()
+        ' Without a log file (one that could not be created, or an interactive run) there is
+        ' nothing to close.
+        If sw IsNot Nothing Then sw.Close()
     End Sub
     ''' <summary>
     ''' strTo is comma-separated and strAttachments is semicolon-separated file paths. sAlt is the
@@ -389,6 +391,8 @@ Module MainModule
         Catch ex As Exception
 
             WriteToLog("Error:  " & strTo & " - " & ex.Message)
+            ' Releases the attachment files already opened for this message.
+            If message IsNot Nothing Then message.Dispose()
             gbError = True
             If gbAuto = False Then
                 frmMain.oErrors.Value += 1
@@ -431,6 +435,8 @@ Module MainModule
                 End If
             End If
             gbMsgSent = True
+            ' The message is done with, so its attachment files are released.
+            mail.Dispose()
         Catch ex As Exception
             WriteToLog(ex.Message)
         End Try

@@ -137,7 +137,7 @@ Public Class Reporter
 		rectF1 = New RectangleF(iLM + 2, iStartRow, iRM, 20)
     args.Graphics.DrawString("", f, Brushes.Black, rectF1, sF)
 
-    For iCount = 0 To 50
+    For iCount = 0 To 49
       Try
         ' for grid reports
         If iDataRow <= cvaLines.Length - 1 Then
@@ -200,9 +200,10 @@ Public Class Reporter
     Dim lenDataGrid As Integer
     If cvbPrintGrid Then
       lenDataGrid = VisibleRows()
-      ' Ceiling division: 120 visible rows gives 2 whole pages plus a remainder of 20, so 3 pages.
-      iPages = CInt(Int(lenDataGrid / 50))
-      iPages = IIf((lenDataGrid Mod 50 = 0), iPages, iPages + 1)
+      ' Ceiling division by the 59 rows that PrintPageL puts on a page: 120 visible rows give 2
+      ' whole pages plus a remainder of 2, so 3 pages.
+      iPages = CInt(Int(lenDataGrid / 59))
+      iPages = IIf((lenDataGrid Mod 59 = 0), iPages, iPages + 1)
       ' Column widths must be measured here, before TooBig and PrintPageL read cvaColWidths.
       SetColWidths()
     Else
@@ -291,13 +292,13 @@ Public Class Reporter
             If cvdDataGrid.Columns.Item(iCount).Visible Then
               w = cvaColWidths(iCount) + 8
               rectF1 = New RectangleF(iLM + 2, iRowNow, w, 12)
-              args.Graphics.DrawString(cvdDataGrid.Rows(iDataRow).Cells(iCount).Value.ToString.Trim, f9, Brushes.Black, rectF1)
+              args.Graphics.DrawString(Convert.ToString(cvdDataGrid.Rows(iDataRow).Cells(iCount).Value).Trim, f9, Brushes.Black, rectF1)
               iLM += w
             End If
           Next
           w = cvaColWidths(iCount) + 8
           rectF1 = New RectangleF(iLM + 2, iRowNow, w, 12)
-          args.Graphics.DrawString(cvdDataGrid.Rows(iDataRow).Cells(iCount).Value.ToString.Trim, f9, Brushes.Black, rectF1)
+          args.Graphics.DrawString(Convert.ToString(cvdDataGrid.Rows(iDataRow).Cells(iCount).Value).Trim, f9, Brushes.Black, rectF1)
           iLM += w
           iRowNow = iRowNow + 12
         End If
@@ -318,6 +319,7 @@ Public Class Reporter
 
 
     End Try
+    gr.Dispose()
   End Sub
 
   Private Function VisibleRows() As Integer
@@ -370,6 +372,7 @@ Public Class Reporter
         Next
       End If
     Next
+    gr.Dispose()
   End Sub
 
   Private Sub DrawGridL(ByVal args As System.Drawing.Printing.PrintPageEventArgs, ByVal itop As Integer)

@@ -111,12 +111,13 @@ Public Class frmEditor
     Private Sub SpellChecker_DeletedWord(ByVal sender As Object, _
         ByVal e As NetSpell.SpellChecker.SpellingEventArgs) _
         Handles Speller.DeletedWord
-        ' Every occurrence of the word is removed, not only the flagged one.
-        Editor.BodyText = Editor.BodyText.Replace(e.Word, "")
+        ' Every occurrence of the word as a whole word is removed from the body's HTML, so the
+        ' markup stays and longer words that contain it are left alone.
+        Editor.BodyHtml = Regex.Replace(Editor.BodyHtml, "\b" & Regex.Escape(e.Word) & "\b", "")
     End Sub
 
     Private Sub SpellChecker_ReplacedWord(ByVal sender As Object, ByVal e As NetSpell.SpellChecker.ReplaceWordEventArgs) Handles Speller.ReplacedWord
-        Editor.BodyHtml = Editor.BodyHtml.Replace(e.Word, e.ReplacementWord)
+        Editor.BodyHtml = Regex.Replace(Editor.BodyHtml, "\b" & Regex.Escape(e.Word) & "\b", e.ReplacementWord.Replace("$", "$$"))
     End Sub
 
 #End Region
@@ -136,6 +137,7 @@ Public Class frmEditor
                 ImageLink = ImageLink & " src =  '" & sURL & "' alt='Image file' >"
                 Editor.PasteImageURL(ImageLink)
             End If
+            frmIMG.Dispose()
 
         Catch ex As Exception
 
@@ -154,6 +156,7 @@ Public Class frmEditor
 
             Editor.PasteImageURL(frmTable.sTable)
         End If
+        frmTable.Dispose()
 
     End Sub
 
@@ -165,6 +168,7 @@ Public Class frmEditor
         If htmlForm.sHTML <> "" Then
             Editor.Html = htmlForm.sHTML
         End If
+        htmlForm.Dispose()
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Close()

@@ -32,7 +32,10 @@ Public Class frmIMG
         Try
             If txtURL.Text <> "" Then
                 ' A failed download or an unreadable image ends up in the Catch below.
-                imgNet = New Bitmap(New System.IO.MemoryStream(New WebClient().DownloadData(txtURL.Text)))
+                Using wc As New WebClient()
+                    If imgNet IsNot Nothing Then imgNet.Dispose()
+                    imgNet = New Bitmap(New System.IO.MemoryStream(wc.DownloadData(txtURL.Text)))
+                End Using
 
                 ipWidth.Value = imgNet.Width
                 ipHeight.Value = imgNet.Height

@@ -237,6 +237,7 @@ Partial Public Class frmMain
             ' logged and flagged through gbAutoError.
             Me.Cursor = Cursors.Default
             chkAddresses.Value = 0
+            bAddresses = False
             btnStart.Enabled = False
             If gbAuto Then
                 WriteToLog("Error loading address list:  " & ex.Message)
@@ -286,6 +287,7 @@ Partial Public Class frmMain
             Me.Cursor = Cursors.Default
 
             oFoo.ShowDialog()
+            oFoo.Dispose()
 
         Catch ex As Exception
 

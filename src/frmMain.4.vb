@@ -190,6 +190,7 @@ Partial Public Class frmMain
             ' Any load failure withdraws the message step, so Start cannot be used with a partly
             ' loaded message.
             chkMessage.Value = 0
+            bMessage = False
             btnStart.Enabled = False
             If gbAuto Then
                 WriteToLog("Error loading message:  " & ex.Message)
@@ -216,7 +217,8 @@ Partial Public Class frmMain
                 sTitle = txtSubject.Text
             End If
         Catch ex As Exception
-
+            ' A title that is opened and never closed counts as no title.
+            sTitle = txtSubject.Text
         End Try
         Return sTitle
     End Function
@@ -299,6 +301,9 @@ Partial Public Class frmMain
             gbPaused = False
             bStop = False
             'number delimited
+            ' With nothing chosen, the same entries as Save Settings and DoWait are used.
+            If cboBatch.SelectedIndex < 0 Then cboBatch.SelectedIndex = 3
+            If cboWait.SelectedIndex < 0 Then cboWait.SelectedIndex = 1
             iMod = CInt(cboBatch.SelectedItem.ToString())
             iNewWait = CInt(cboWait.SelectedItem.ToString())
             iWait = iNewWait * 1000
@@ -342,7 +347,8 @@ Partial Public Class frmMain
                                 iCount += 1
                                 iRow += 1
                                 If Not gbAuto Then
-                                    oCounter.Value = iRow
+                                    ' Counts each handled row, as the skipped rows do below.
+                                    oCounter.Value += 1
                                     If oTotalMsg.Value > 0 Then
                                         oTotalMsg.Value -= 1
                                     End If
@@ -700,7 +706,12 @@ Partial Public Class frmMain
                 Else
                     OEditText = New frmTextEditor
                     With OEditText
-                        .sText = Merge(DataGrid.CurrentRow.Index, txtMessage.Text)
+                        ' As for HTML, a message with no list loaded is shown unmerged.
+                        If DataGrid.RowCount <> 0 Then
+                            .sText = Merge(DataGrid.CurrentRow.Index, txtMessage.Text)
+                        Else
+                            .sText = txtMessage.Text
+                        End If
                         .bPreview = True
                         .ShowDialog()
                     End With

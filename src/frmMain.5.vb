@@ -54,9 +54,9 @@ Partial Public Class frmMain
                     ' Same pattern: i is left at the last column index for the line below. With
                     ' one column this loop does not run and only cell 0 is written.
                     For i = 0 To LogGrid.ColumnCount - 2
-                        sRow &= LogGrid.Rows(j).Cells(i).Value.ToString & vbTab
+                        sRow &= CStr(LogGrid.Rows(j).Cells(i).Value) & vbTab
                     Next
-                    sRow &= LogGrid.Rows(j).Cells(i).Value.ToString
+                    sRow &= CStr(LogGrid.Rows(j).Cells(i).Value)
                     sw.WriteLine(sRow)
                 Next
 
@@ -65,6 +65,9 @@ Partial Public Class frmMain
                 Saved()
             End If
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
+            Me.Cursor = Cursors.Default()
+            ErrorMsg("Error saving log!")
         End Try
     End Sub
 
@@ -170,6 +173,8 @@ Partial Public Class frmMain
                     sw.Close()
                     Saved()
                 Catch ex As Exception
+                    If sw IsNot Nothing Then sw.Close()
+                    ErrorMsg("Error saving definition!")
                 End Try
             End If
         Else
@@ -235,9 +240,11 @@ Partial Public Class frmMain
                 chkNonDelivery.Checked = IIf(oINI.GetKeyValue("Message", "NonDelivery") = "True", True, False)
                 chkRead.Checked = IIf(oINI.GetKeyValue("Message", "Read") = "True", True, False)
                 sAttachments = oINI.GetKeyValue("Message", "Attachments")
+                ' The definition's attachments replace any listed before; none leaves the list empty.
+                cboAttachments.Items.Clear()
                 sAttachment = Split(sAttachments, ";")  'find number of attachments
                 For i = 0 To sAttachment.Length - 1  'Fill combo box with attachments
-                    cboAttachments.Items.Add(sAttachment(i))
+                    If sAttachment(i) <> "" Then cboAttachments.Items.Add(sAttachment(i))
                 Next
 
                 'Enable Run button
@@ -472,11 +479,11 @@ Partial Public Class frmMain
                 End Try
             End If
         ElseIf sCmd = "Last Row" Then
-            ' Scrolls to the second-to-last grid row. Setting the cursor on the last row may
-            ' raise, and that is ignored.
-            DataGrid.FirstDisplayedScrollingRowIndex = DataGrid.RowCount - 2
+            ' Scrolls to the last data row, the one above the new-entry row, and puts the cursor
+            ' there. With no data rows, or a hidden last row, this raises, and that is ignored.
             Try 'set cell cursor based on last row
-                DataGrid.CurrentCell = DataGrid.Rows(DataGrid.RowCount - 1).Cells(0)
+                DataGrid.FirstDisplayedScrollingRowIndex = DataGrid.RowCount - 2
+                DataGrid.CurrentCell = DataGrid.Rows(DataGrid.RowCount - 2).Cells(0)
             Catch
             End Try
         ElseIf sCmd = "First Row" Then
@@ -531,12 +538,12 @@ Partial Public Class frmMain
             For j = 0 To LogGrid.RowCount - 1
                 ' Only rows whose last column contains "ERROR:" are exported, matched
                 ' case-sensitively. The header line is written in any case.
-                If LogGrid.Rows(j).Cells(LogGrid.ColumnCount - 1).Value.ToString.IndexOf("ERROR:") <> -1 Then
+                If ("" & CStr(LogGrid.Rows(j).Cells(LogGrid.ColumnCount - 1).Value)).IndexOf("ERROR:") <> -1 Then
                     sRow = ""
                     For i = 0 To LogGrid.ColumnCount - 2
-                        sRow &= LogGrid.Rows(j).Cells(i).Value.ToString & vbTab
+                        sRow &= CStr(LogGrid.Rows(j).Cells(i).Value) & vbTab
                     Next
-                    sRow &= LogGrid.Rows(j).Cells(i).Value.ToString
+                    sRow &= CStr(LogGrid.Rows(j).Cells(i).Value)
                     sw.WriteLine(sRow)
                 End If
             Next

@@ -14,10 +14,12 @@ Partial Public Class frmMain
             dr = YesNo("Save changes?")
             If dr = Windows.Forms.DialogResult.Yes Then
                 btnUtilSave_Click(Nothing, Nothing)
+                ' A save that was cancelled or failed leaves the changes, and this list, in place.
+                If bChanged Then Exit Sub
             ElseIf dr = Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
             End If
-            ' This is reached after both Yes and No, so the prompt is not shown again.
+            ' This is reached after a save and after No, so the prompt is not shown again.
             bChanged = False
         End If
 
@@ -32,9 +34,8 @@ Partial Public Class frmMain
             oFD.RestoreDirectory = True
             oFD.ShowDialog()
 
-            gsLastDir = IO.Path.GetDirectoryName(oFD.FileName)
-
             If Not oFD.FileName = "" Then
+                gsLastDir = IO.Path.GetDirectoryName(oFD.FileName)
                 If IsFileOpen(oFD.FileName) = False Then
                     'Handle mergine emails to address files:
                     If chkMerge.Checked = True Then
@@ -74,6 +75,9 @@ Partial Public Class frmMain
                 End If
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            ErrorMsg("Error(s) occurred reading file.  Please verify correct" & vbCrLf & _
+                "file type and header row selections.")
         End Try
 
     End Sub
@@ -91,7 +95,7 @@ Partial Public Class frmMain
                 ' RowCount - 2 skips the new-entry row. Values of two characters or fewer are left
                 ' as they are.
                 For iRow = 0 To UtilDataGrid.RowCount - 2
-                    sTemp = UtilDataGrid.Rows(iRow).Cells(iColNo).Value.ToString
+                    sTemp = "" & CStr(UtilDataGrid.Rows(iRow).Cells(iColNo).Value)
                     If sTemp.Length > 2 Then
                         UtilDataGrid.Rows(iRow).Cells(iColNo).Value = StrConv(sTemp, VbStrConv.ProperCase)
                     End If
@@ -157,7 +161,7 @@ Partial Public Class frmMain
                 Try
                     ' RowCount - 2 is the last data row.
                     UtilDataGrid.FirstDisplayedScrollingRowIndex = UtilDataGrid.RowCount - 2
-                    UtilDataGrid.CurrentCell = UtilDataGrid.Rows(UtilDataGrid.RowCount - 1).Cells(0)
+                    UtilDataGrid.CurrentCell = UtilDataGrid.Rows(UtilDataGrid.RowCount - 2).Cells(0)
                 Catch
                 End Try
 
@@ -189,10 +193,10 @@ Partial Public Class frmMain
                 Dim sFileName As String = frm.txtFolder.Text & "\" & frm.txtBaseName.Text
                 Dim sExt As String = IIf(frm.radCSV.Checked, ".csv", ".txt")
                 iNoOfRecToSave = CInt(frm.cboRecords.Text)
-                ' The number of files is the row count divided by the records per file, rounded
-                ' up. For example, 2500 rows at 1000 per file gives "2.5", which is cut to 2, and
-                ' the remainder of 500 adds a third file.
-                Dim sTemp As String = (UtilDataGrid.RowCount - 1) / iNoOfRecToSave
+                ' The number of files is the visible row count, less the new-entry row, divided by
+                ' the records per file, rounded up. For example, 2500 rows at 1000 per file gives
+                ' "2.5", which is cut to 2, and the remainder of 500 adds a third file.
+                Dim sTemp As String = (UtilDataGrid.Rows.GetRowCount(DataGridViewElementStates.Visible) - 1) / iNoOfRecToSave
                 If sTemp.IndexOf(".") <> -1 Then
                     Dim sTemp2 As String = sTemp.Substring(0, sTemp.IndexOf("."))
                     k = CInt(sTemp2)
@@ -201,7 +205,7 @@ Partial Public Class frmMain
                 End If
 
                 ' A non-zero remainder is treated as True.
-                If (UtilDataGrid.RowCount - 1) Mod iNoOfRecToSave Then
+                If (UtilDataGrid.Rows.GetRowCount(DataGridViewElementStates.Visible) - 1) Mod iNoOfRecToSave Then
                     k = k + 1
                 End If
                 For j = 1 To k
@@ -252,9 +256,9 @@ Partial Public Class frmMain
                 sLine = ""
                 For i = 0 To UtilDataGrid.ColumnCount - 1
                     If bCSV = True Then
-                        sLine = sLine & """" & UtilDataGrid.Rows(iSplitRow).Cells(i).Value.ToString & ""","
+                        sLine = sLine & """" & CStr(UtilDataGrid.Rows(iSplitRow).Cells(i).Value) & ""","
                     Else
-                        sLine = sLine & UtilDataGrid.Rows(iSplitRow).Cells(i).Value.ToString & ChrW(9)
+                        sLine = sLine & CStr(UtilDataGrid.Rows(iSplitRow).Cells(i).Value) & ChrW(9)
                     End If
                 Next
                 sw.WriteLine(sLine.Substring(0, sLine.Length - 1))
@@ -281,6 +285,7 @@ Partial Public Class frmMain
         Dim sTemp As String
         Dim sExt As String
         Dim sVal As String = ""
+        Dim sw As System.IO.StreamWriter = Nothing
 
         With oSD
             .FileName = txtUtilFileName.Text
@@ -292,7 +297,7 @@ Partial Public Class frmMain
                 ' Only a "CSV" extension, in any case, writes quoted comma-separated values. Every
                 ' other extension writes tab-separated values.
                 sExt = oSD.FileName.ToUpper.Substring(oSD.FileName.LastIndexOf(".") + 1)
-                Dim sw As New System.IO.StreamWriter(oSD.FileName)
+                sw = New System.IO.StreamWriter(oSD.FileName)
 
                 'Save header:
 
@@ -337,6 +342,7 @@ Partial Public Class frmMain
                 Saved()
             End If
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             ErrorMsg("Error occurred writing to disk - make sure you have" & ChrW(13) & ChrW(10) & "write privileges in selected folder!")
         End Try
 
@@ -419,8 +425,8 @@ Partial Public Class frmMain
         ' A VB array bound is the upper index, so this array has LogGrid.ColumnCount + 1 elements.
         sBuild = New String(LogGrid.ColumnCount) {}
 
-        ' The sort must come first. RemoveDupes depends on it for both the blank scan and the
-        ' comparison with the neighbouring row.
+        ' The sort must come first. RemoveDupes depends on it for the comparison with the
+        ' neighbouring row.
         DataGrid.Sort(DataGrid.Columns(giEmail), System.ComponentModel.ListSortDirection.Ascending)
 
         iRet = RemoveDupes()
@@ -434,7 +440,7 @@ Partial Public Class frmMain
                         ' values are copied to the log.
                         DataGrid.Rows(iCount).Cells(giEmail).Value = Space(24)
                         For i = 0 To DataGrid.ColumnCount - 1
-                            sBuild(i) = DataGrid.Rows(iCount).Cells(i).Value.ToString.Trim
+                            sBuild(i) = ("" & CStr(DataGrid.Rows(iCount).Cells(i).Value)).Trim
 
                         Next
                         ' After the loop, i equals DataGrid.ColumnCount, so the message goes in
@@ -505,29 +511,36 @@ Partial Public Class frmMain
 
         Dim iRet As Integer = 0
         Dim i As Integer
+        Dim iKept As Integer = 0 ' the last row left visible
         Dim sDupe As String
 
         'Check for blank emails:
 
         For i = 0 To UtilDataGrid.RowCount - 2
-            If Not String.IsNullOrEmpty(UtilDataGrid.Rows(i).Cells(giEmail).Value.ToString.Trim) Then Exit For
-
-            ' Blank addresses sort to the top, so the loop stops at the first non-blank one. Each
-            ' blank gets its own label with its row number, so blanks never match each other as
-            ' duplicates, and FilterAdds can find them by the "Blank E-Mail" text.
-            UtilDataGrid.Rows(i).Cells(giEmail).Value = "Blank E-Mail Row#" & i
+            ' Every row is looked at: an empty cell (a short line or a row added by hand) need not
+            ' sort to the top as a blank text does. Each blank gets its own label with its row
+            ' number, so blanks never match each other as duplicates, and FilterAdds can find
+            ' them by the "Blank E-Mail" text.
+            If String.IsNullOrEmpty(("" & CStr(UtilDataGrid.Rows(i).Cells(giEmail).Value)).Trim) Then
+                UtilDataGrid.Rows(i).Cells(giEmail).Value = "Blank E-Mail Row#" & i
+            End If
         Next
 
 
         For i = 1 To UtilDataGrid.RowCount - 2
             ' This relies on the sort by email, which puts equal addresses next to each other. The
             ' comparison ignores case but not surrounding spaces. In a run of equal addresses the
-            ' first row stays visible and every later one is hidden and logged.
-            If CStr(UtilDataGrid.Rows(i).Cells(giEmail).Value).ToUpper = CStr(UtilDataGrid.Rows(i - 1).Cells(giEmail).Value).ToUpper Then
-                UtilDataGrid.Rows(i).Visible = False
-                sDupe = UtilDataGrid.Rows(i).Cells(giEmail).Value.ToString.Trim
-                WriteToErrorLog(sDupe, UtilDataGrid, "ERROR:  Duplicate")
-                iRet = iRet + 1
+            ' first visible row stays visible and every later visible one is hidden and logged;
+            ' rows already hidden (deleted by the user) are passed over.
+            If UtilDataGrid.Rows(i).Visible Then
+                If UtilDataGrid.Rows(iKept).Visible AndAlso CStr(UtilDataGrid.Rows(i).Cells(giEmail).Value).ToUpper = CStr(UtilDataGrid.Rows(iKept).Cells(giEmail).Value).ToUpper Then
+                    UtilDataGrid.Rows(i).Visible = False
+                    sDupe = UtilDataGrid.Rows(i).Cells(giEmail).Value.ToString.Trim
+                    WriteToErrorLog(sDupe, UtilDataGrid, "ERROR:  Duplicate")
+                    iRet = iRet + 1
+                Else
+                    iKept = i
+                End If
             End If
         Next
 

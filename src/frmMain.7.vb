@@ -272,6 +272,7 @@ Partial Public Class frmMain
         btnStart.Enabled = False
         btnColumns.Enabled = False
         chkAddresses.Value = 0
+        bAddresses = False
     End Sub
     Private Sub btnUtilClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUtilClose.Click
         Dim sResult As Windows.Forms.DialogResult
@@ -304,6 +305,7 @@ Partial Public Class frmMain
         txtSubject.Text = ""
         btnCloseMsg.Enabled = False
         chkMessage.Value = 0
+        bMessage = False
         btnStart.Enabled = False
     End Sub
     Private Sub TabControl1_SelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles TabControl1.SelectedTabChanged
@@ -525,6 +527,9 @@ Partial Public Class frmMain
                 End If
             Next
 
+            ' Read before the old row goes, so a port that is no number leaves the profile as it was.
+            iPort = CInt("0" & txtPort.Text)
+
             With cmdEdit
                 .Connection = cnl
                 .CommandType = System.Data.CommandType.Text
@@ -546,7 +551,6 @@ Partial Public Class frmMain
                 .Parameters.AddWithValue("Email", txtFrom.Text)
                 .Parameters.AddWithValue("Name", txtName.Text)
                 .Parameters.AddWithValue("SMTPHost", txtSMTP.Text)
-                iPort = CInt("0" & txtPort.Text)
                 .Parameters.AddWithValue("SMTPPort", iPort)
                 .Parameters.AddWithValue("SSL", chkSSL.Checked)
                 .Parameters.AddWithValue("Authenticate", Not radNone.Checked)

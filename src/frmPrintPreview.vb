@@ -21,6 +21,10 @@ Public Class frmPrintPreview
         mTotalPages = iPages
 
         AddHandler cboView.SelectedIndexChanged, AddressOf cboView_SelectedIndexChanged
+        ' Each run of the document, for the preview or the printer, counts its pages again.
+        AddHandler ppv.Document.BeginPrint, AddressOf Document_BeginPrint
+        AddHandler ppv.Document.PrintPage, AddressOf PrintAPage
+        AddHandler ppv.Document.EndPrint, AddressOf EndPrint
     End Sub
 
     Private Sub Document_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
@@ -125,6 +129,7 @@ Public Class frmPrintPreview
                 ppv.Document.PrintController = New StandardPrintController()
                 ppv.Document.Print()
             Catch Ex As Exception
+                frmMain.ErrorMsg("Error printing!" & vbCrLf & Ex.Message)
             End Try
         End If
 
@@ -169,12 +174,15 @@ Public Class frmPrintPreview
             Case 0
                 ppv.Rows = 1
                 ppv.Columns = 1
+                mVisibilePages = 1
             Case 1
                 ppv.Rows = 1
                 ppv.Columns = 2
+                mVisibilePages = 2
             Case 2
                 ppv.Rows = 2
                 ppv.Columns = 2
+                mVisibilePages = 4
         End Select
     End Sub
 

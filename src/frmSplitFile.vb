@@ -4,7 +4,7 @@ Public Class frmSplitFile
     Private Sub txtBaseFile_ButtonCustomClick(sender As Object, e As System.EventArgs) Handles txtFolder.ButtonCustomClick
         FBD.SelectedPath = gsLastDir & "\"
         FBD.Description = "Select folder where the split files will be placed."
-        FBD.ShowDialog()
+        If FBD.ShowDialog() <> DialogResult.OK Then Exit Sub
         If FBD.SelectedPath = "" Then Exit Sub
         txtFolder.Text = FBD.SelectedPath
     End Sub
@@ -37,8 +37,7 @@ Public Class frmSplitFile
             cmdOK.Enabled = False
         Else
             ' OK needs both a base name and a folder.
-            If txtFolder.Text.Trim = "" Then Exit Sub
-            cmdOK.Enabled = True
+            cmdOK.Enabled = txtFolder.Text.Trim <> ""
         End If
     End Sub
 End Class

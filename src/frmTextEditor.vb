@@ -3,7 +3,7 @@ Public Class frmTextEditor
     Const MOUSEEVENTF_LEFTDOWN As Integer = &H2
     Const MOUSEEVENTF_LEFTUP As Integer = &H4
 
-    Public Declare Sub mouse_event Lib "user32.dll" (ByVal dwFlags As Long, ByVal dx As Long, ByVal dy As Long, ByVal cButtons As Long, ByVal dwExtraInfo As Long)
+    Public Declare Sub mouse_event Lib "user32.dll" (ByVal dwFlags As Integer, ByVal dx As Integer, ByVal dy As Integer, ByVal cButtons As Integer, ByVal dwExtraInfo As IntPtr)
     Public sText As String
     Public bIsNew As Boolean
     Public bPreview As Boolean = False
@@ -14,6 +14,8 @@ Public Class frmTextEditor
         If bChanged Then
             If frmMain.YesNo("Save changes?") = Windows.Forms.DialogResult.Yes Then
                 btnSave_Click(Nothing, Nothing)
+                ' A cancelled save dialog leaves the text unsaved, so the editor stays open.
+                If bChanged Then e.Cancel = True
             End If
         End If
     End Sub
@@ -30,9 +32,10 @@ Public Class frmTextEditor
             Next
         End If
 
-        ' Setting Text raises TextChanged, which sets bChanged, so preview mode clears it again
-        ' below to avoid a save prompt on close.
+        ' Setting Text raises TextChanged, which sets bChanged, so it is cleared again: the loaded
+        ' text is no change and closing it unedited asks nothing.
         Me.txtEditor.Text = sText
+        bChanged = False
         txtEditor.ReadOnly = bPreview
         If bPreview = True Then
             cboF.Enabled = False
@@ -76,13 +79,12 @@ Public Class frmTextEditor
         Speller.SpellCheck()
     End Sub
     Private Sub SpellChecker_DeletedWord(ByVal sender As System.Object, ByVal e As NetSpell.SpellChecker.SpellingEventArgs) Handles Speller.DeletedWord
-        ' Replace removes every occurrence of the word in the whole text, including inside other
-        ' words, not just the one the checker stopped on.
-        txtEditor.Text = txtEditor.Text.Replace(e.Word, "")
+        ' The checker's own text already lacks the word it stopped on, and only that one.
+        txtEditor.Text = Speller.Text
     End Sub
     Private Sub SpellChecker_ReplacedWord(ByVal sender As System.Object, ByVal e As NetSpell.SpellChecker.ReplaceWordEventArgs) Handles Speller.ReplacedWord
-        ' Replaces every occurrence of the word, including inside longer words.
-        txtEditor.Text = txtEditor.Text.Replace(e.Word, e.ReplacementWord)
+        ' The checker's own text holds the replacement where it stopped, and only there.
+        txtEditor.Text = Speller.Text
     End Sub
 #End Region
 

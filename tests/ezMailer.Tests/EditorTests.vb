@@ -157,8 +157,8 @@ Public Class EditorTests
 
     <Fact>
     Public Sub SpellCheck_ReplacesIgnoresAndDeletesInBothEditors()
-        Dim page = MakeFile("msg.htm", "<HTML><HEAD><TITLE>Spell</TITLE></HEAD><BODY><P>We recieve teh mail, Qzxv</P></BODY></HTML>")
-        Dim text = MakeFile("msg.txt", "We recieve teh mail, Qzxv")
+        Dim page = MakeFile("msg.htm", "<HTML><HEAD><TITLE>Spell</TITLE></HEAD><BODY><P>We recieve teh mail, Qzxv recieved tehx</P></BODY></HTML>")
+        Dim text = MakeFile("msg.txt", "We recieve teh mail, Qzxv recieved tehx")
         ' The build puts the dictionary beside the program only.
         Run(Sub()
                 Dim f = WithPage(page)
@@ -167,7 +167,7 @@ Public Class EditorTests
                 OnDialog = Function(d) Speller(d) OrElse Once(Of frmEditor)(d,
                     Sub(ed)
                         Click(ed, "SpellClick")
-                        html = ed.Editor.BodyText
+                        html = ed.Editor.BodyHtml
                         ed.Close()
                     End Sub)
                 Click(f, "Edit_Click")
@@ -182,8 +182,8 @@ Public Class EditorTests
                     End Sub)
                 Click(f, "Edit_Click")
                 Check()
-                Assert.Equal(vbCrLf & "We receive  mail, Qzxv" & vbCrLf, html)
-                Assert.Equal("We receive  mail, Qzxv" & vbLf, plain)
+                Assert.Equal("<P>We receive  mail, Qzxv recieved tehx</P>", html)
+                Assert.Equal("We receive  mail, Qzxv recieved tehx" & vbLf, plain)
             End Sub)
     End Sub
 
@@ -220,6 +220,8 @@ Public Class EditorTests
                         Click(te, "btnCopy_Click")
                         box.Select(0, 0)
                         Click(te, "btnPaste_Click")
+                        te.Close() ' Yes to saving, then the save dialog is cancelled: the editor stays
+                        Assert.True(te.Visible)
                         Files.Enqueue(saved)
                         Click(te, "btnSave_Click")
                     End Sub)
@@ -238,7 +240,7 @@ Public Class EditorTests
                     End Sub)
                 Click(f, "Preview_Click")
                 Check()
-                Assert.Empty(Said)
+                Assert.Equal({"Save changes?"}, Said)
             End Sub)
     End Sub
 End Class

@@ -6,6 +6,7 @@ Public Class LogHistoryTests
         Calls(f, "CloneGrid", f.DataGrid)
         WriteToErrorLog("ann@log.test", f.DataGrid, "Sent")
         WriteToErrorLog("bob@log.test", f.DataGrid, "ERROR:  refused")
+        f.LogGrid.Rows.Add("Cid", Nothing, "ERROR:  Blank E-Mail Address") ' as a send logs a list row "Cid" with no address
         Return f
     End Function
 
@@ -20,9 +21,10 @@ Public Class LogHistoryTests
                 Click(f, "ButtonItem1_Click")
                 Assert.Equal({"Name" & vbTab & "EMail" & vbTab & "ezMailer Status",
                               "Ann" & vbTab & "ann@log.test" & vbTab & "Sent",
-                              "Bob" & vbTab & "bob@log.test" & vbTab & "ERROR:  refused"},
-                             IO.File.ReadAllLines(IO.Path.Combine(dir, "run.log")).Take(3))
-                Assert.Equal(2, IO.File.ReadAllLines(IO.Path.Combine(dir, "errors.txt")).Length)
+                              "Bob" & vbTab & "bob@log.test" & vbTab & "ERROR:  refused",
+                              "Cid" & vbTab & vbTab & "ERROR:  Blank E-Mail Address"},
+                             IO.File.ReadAllLines(IO.Path.Combine(dir, "run.log")))
+                Assert.Equal(3, IO.File.ReadAllLines(IO.Path.Combine(dir, "errors.txt")).Length)
                 Click(f, "cmdClearLog_Click")
                 Assert.True(f.LogGrid.RowCount <= 1)
             End Sub)

@@ -23,6 +23,8 @@ Public Class SendTests
                 Dim f = Ready(MainWindow(), list)
                 f.cboAttachments.Items.Add(fixedFile)
                 f.chkRead.Checked = True
+                f.cboBatch.SelectedIndex = -1
+                f.cboWait.SelectedIndex = -1
                 Click(f, "cmdStart_Click")
                 Dim ann = MailsTo("ann@send.test")
                 Assert.Single(ann)
@@ -37,6 +39,7 @@ Public Class SendTests
                 Assert.Contains("ERROR:  Blank E-Mail Address", log)
                 Assert.Contains("Attachment not found!", log)
                 Assert.Equal(2, log.Where(Function(s) s = "Sent").Count())
+                Assert.Equal(4.0, Field(f, "oCounter").Value)
                 Assert.Equal(1, f.HistoryGrid.RowCount - If(f.HistoryGrid.AllowUserToAddRows, 1, 0))
                 Assert.Contains("Finished - Error(s) occurred" & vbCrLf & "please check Program Log!", Said)
             End Sub)
@@ -113,8 +116,14 @@ Public Class SendTests
                 Assert.Equal(list, f.txtAddressFile.Text)
                 Assert.Equal("2", f.txtRecords.Text)
                 Assert.Equal("Dear %Name%," & vbLf, f.txtMessage.Text)
-                Assert.Equal(attachment, f.cboAttachments.Items(0).ToString())
+                Files.Enqueue(def)
+                Click(f, "btnOpenDef_Click")
+                Assert.Equal({attachment}, f.cboAttachments.Items.Cast(Of String))
                 Assert.True(f.btnStart.Enabled)
+                f.oSD.OverwritePrompt = False : f.oSD.AddExtension = False
+                Files.Enqueue("/dev/full") ' a full disk
+                Click(f, "cmdSaveDef_Click")
+                Assert.Contains(Said, Function(s) s.StartsWith("Error saving definition"))
             End Sub)
     End Sub
 
@@ -131,12 +140,16 @@ Public Class SendTests
                            "Username=", "Password=", "SSL=0", "Authenticate=0", "[Batch]", "Size=0", "Wait=0", "SMTPWait=True",
                            "[Address List]", "File=" & list, "EMail=1", "[Message]", "Format=1", "File=" & page,
                            "Subject=""Auto""", "Attachments=", "Delivery=False", "NonDelivery=False", "Read=False")
+        Dim start = Function(file As String) As Integer
+                        Dim psi As New ProcessStartInfo("mono", """" & IO.Path.Combine(Bin, "ezMailer.exe") & """ """ & file & """") With {.UseShellExecute = False}
+                        psi.EnvironmentVariables("HOME") = home
+                        Using p = Process.Start(psi)
+                            Assert.True(p.WaitForExit(180000))
+                            Return p.ExitCode
+                        End Using
+                    End Function
         Dim unattended = Function(file As String) As String
-                             Dim psi As New ProcessStartInfo("mono", """" & IO.Path.Combine(Bin, "ezMailer.exe") & """ """ & file & """") With {.UseShellExecute = False}
-                             psi.EnvironmentVariables("HOME") = home
-                             Using p = Process.Start(psi)
-                                 Assert.True(p.WaitForExit(180000))
-                             End Using
+                             Assert.Equal(0, start(file))
                              Dim logs = IO.Directory.GetFiles(IO.Path.Combine(home, "ezMailer"), "ezMailer*.log")
                              Assert.Single(logs)
                              Dim text = IO.File.ReadAllText(logs(0))
@@ -144,6 +157,9 @@ Public Class SendTests
                              Return text
                          End Function
         Assert.Contains("missing.def Not Found!", unattended(def & ".missing.def"))
+        IO.Directory.Delete(IO.Path.Combine(home, "ezMailer"))
+        Assert.Equal(0, start(def & ".missing.def")) ' no folder for the log: the run still ends in order
+        IO.Directory.CreateDirectory(IO.Path.Combine(home, "ezMailer"))
         Dim log = unattended(def)
         Assert.Contains("Finished - 2 Emails sent.", log)
         Assert.Contains("Message Sent To:  ann@auto.test", log)

@@ -76,6 +76,12 @@ Public Class SettingsTests
                 Click(f, "btnSaveSettings_Click")
                 Assert.Equal("Work", f.cboSettings.Text)
                 Assert.Equal("work.ezmailer.test", f.txtSMTP.Text)
+                f.txtPort.Text = "25x"
+                Click(f, "btnSaveSettings_Click")
+                Assert.Contains("Error occured saving settings to database!", Said)
+                Using cmd As New System.Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM Settings WHERE Description='Work'", MainModule.cnl)
+                    Assert.Equal(1L, cmd.ExecuteScalar())
+                End Using
 
                 For Each remaining In {2, 1, 0}
                     Click(f, "btnDeleteSet_Click")

@@ -32,10 +32,12 @@ Public Class UtilityTests
                 Open(f, IO.Path.Combine(dir, "out.csv"))
                 Assert.Equal("Col1", f.UtilDataGrid.Columns(0).HeaderText)
                 Assert.Equal("2", f.txtUtilRecs.Text)
+                f.UtilDataGrid.Rows.Add() ' a row the user added and left empty
                 Menu(f, 0, f.cmUtils.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Proper Capitalization"))
+                Click(f, "btnUtilOpenAddFile_Click") ' Yes to saving, then the save dialog is cancelled: the list stays
                 Files.Enqueue(IO.Path.Combine(dir, "out.txt"))
                 Click(f, "btnUtilClose_Click")
-                Assert.Contains("Save changes?", Said)
+                Assert.Equal(2, Said.Where(Function(s) s = "Save changes?").Count())
                 Assert.Equal("Ann Smith" & vbTab & "ann@u.test", IO.File.ReadAllLines(IO.Path.Combine(dir, "out.txt"))(1))
                 Assert.Equal(0, f.UtilDataGrid.ColumnCount)
             End Sub)
@@ -43,7 +45,7 @@ Public Class UtilityTests
 
     <Fact>
     Public Sub Filter_HidesAndLogsDuplicateBlankMalformedAndSuspiciousAddresses()
-        Dim path = MakeFile("list.csv", "Name,EMail", "A,good@f.test", "B,good@f.test", "C,", "D,not-an-address", "E,unsubscribe@f.test", "F,other@f.test")
+        Dim path = MakeFile("list.csv", "Name,EMail", "A,good@f.test", "B,good@f.test", "C,", "D,not-an-address", "E,unsubscribe@f.test", "F,other@f.test", "G")
         Run(Sub()
                 Dim f = MainWindow()
                 Open(f, path)
@@ -51,10 +53,20 @@ Public Class UtilityTests
                 Assert.Equal({"good@f.test", "other@f.test"}, Cells(f, 1))
                 Assert.Equal("2", f.txtUtilRecs.Text)
                 Dim log = f.LogGrid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(2).Value) & " " & CStr(r.Cells(1).Value)).ToList()
-                Assert.Equal(4, log.Count)
+                Assert.Equal(5, log.Count)
                 Assert.Contains("ERROR:  Suspicious unsubscribe@f.test", log)
                 Assert.Contains("ERROR:  Missing/Invalid not-an-address", log)
-                Assert.Contains(Said, Function(s) s.StartsWith("4 Duplicate/invalid addresses found and removed."))
+                Assert.Contains(Said, Function(s) s.StartsWith("5 Duplicate/invalid addresses found and removed."))
+
+                Reply = "No"
+                Open(f, MakeFile("dups.csv", "Name,EMail", "A,dup@f.test", "B,dup@f.test"))
+                Reply = "Yes"
+                f.UtilDataGrid.CurrentCell = f.UtilDataGrid.Rows(0).Cells(0)
+                Menu(f, 0, f.cmUtils.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Delete Selected Row"))
+                Reply = "No"
+                Click(f, "btnFilter_Click") ' the copy left after a delete is no duplicate
+                Assert.Equal({"dup@f.test"}, Cells(f, 1))
+                Assert.Contains("Finished - no duplicate/invalid addresses found.", Said)
             End Sub)
     End Sub
 
@@ -66,17 +78,18 @@ Public Class UtilityTests
         Run(Sub()
                 Dim f = MainWindow()
                 Open(f, path)
-                OnDialog = Function(d)
-                               If TypeOf d IsNot frmSplitFile Then Return False
-                               Dim s = DirectCast(d, frmSplitFile)
-                               s.txtFolder.Text = outDir
-                               s.txtBaseName.Text = "part"
-                               s.cboRecords.SelectedIndex = 0
-                               s.radTab.Checked = True
-                               s.cmdOK.PerformClick()
-                               Return True
-                           End Function
+                OnDialog = Function(d) MessageTests.Once(Of frmSplitFile)(d,
+                    Sub(s)
+                        s.txtFolder.Text = outDir
+                        Click(s, "txtBaseFile_ButtonCustomClick") ' the folder dialog, cancelled
+                        Assert.Equal(outDir, s.txtFolder.Text)
+                        s.txtBaseName.Text = "part"
+                        s.cboRecords.SelectedIndex = 0
+                        s.radTab.Checked = True
+                        s.cmdOK.PerformClick()
+                    End Sub)
                 Click(f, "btnSplitFile_Click")
+                MessageTests.Check()
                 Assert.Equal(26, IO.File.ReadAllLines(IO.Path.Combine(outDir, "part1.txt")).Length)
                 Assert.False(IO.File.Exists(IO.Path.Combine(outDir, "part2.txt")))
             End Sub)
@@ -139,13 +152,20 @@ Public Class UtilityTests
         Run(Sub()
                 Dim f = MainWindow()
                 Open(f, AddressTests.List("list.csv", 25))
-                For i = 1 To 40
-                    f.UtilDataGrid.Rows.Add("Typed" & i, "typed" & i & "@p.test")
+                For i = 1 To 85
+                    f.UtilDataGrid.Rows.Add("Typed" & i, If(i = 1, Nothing, "typed" & i & "@p.test"))
                 Next
                 Click(f, "btnPrint_Click")
                 Dim p = Application.OpenForms.OfType(Of frmPrintPreview).Single()
                 Application.DoEvents()
-                Assert.Equal(2, p.mTotalPages)
+                Assert.Equal({2, 2}, {p.iPages, p.mTotalPages}) ' 59 rows a page
+                Dim doc = p.ppv.Document
+                Dim report = DirectCast(Field(doc, "PrintPage"), [Delegate]).GetInvocationList()(0).Target
+                Dim rowsDone As New List(Of Integer)
+                AddHandler doc.PrintPage, Sub() rowsDone.Add(CInt(Field(report, "iDataRow")))
+                doc.PrintController = New Drawing.Printing.PreviewPrintController()
+                doc.Print()
+                Assert.Equal(59, rowsDone(0)) ' the row with an empty cell stops no page
                 Click(p, "NextClick")
                 Assert.Equal(1, p.ppv.StartPage)
                 Click(p, "PreviousClick")
@@ -155,6 +175,9 @@ Public Class UtilityTests
                 Assert.True(p.ppv.Zoom > zoom)
                 p.cboView.SelectedIndex = 2
                 Assert.Equal(4, p.ppv.Columns * p.ppv.Rows)
+                p.cboView.SelectedIndex = 1
+                Click(p, "NextClick") ' both pages are in view already
+                Assert.Equal(0, p.ppv.StartPage)
                 Dim pdfs = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
                 Dim printed = If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs).Length, 0)
                 Click(p, "PrintClick")
