@@ -143,6 +143,8 @@ Public Class EditorTests
             End Sub)
     End Sub
 
+    Private Shared beforeDelete As String
+
     ''' <summary>Answers the spell check: "recieve" replaced by "receive", "teh" deleted, others ignored.</summary>
     Private Shared Function Speller(d As Form) As Boolean
         If d.GetType().Name = "MessageBoxForm" Then d.Close() : Return True
@@ -151,6 +153,7 @@ Public Class EditorTests
                 Dim word = s.Controls.OfType(Of Label).Single().Text
                 Dim answer = If(word.EndsWith(" recieve"), "Replace", If(word.EndsWith(" teh"), "Delete", "Ignore"))
                 If answer = "Replace" Then s.Controls.OfType(Of ListBox).Single().SelectedItem = "receive"
+                If answer = "Delete" Then beforeDelete = Application.OpenForms.OfType(Of frmTextEditor).Select(Function(t) t.txtEditor.Text).SingleOrDefault()
                 s.Controls.OfType(Of Button).Single(Function(b) b.Text = answer).PerformClick()
             End Sub, "SpellDialog")
     End Function
@@ -183,6 +186,7 @@ Public Class EditorTests
                 Click(f, "Edit_Click")
                 Check()
                 Assert.Equal("<P>We receive  mail, Qzxv recieved tehx</P>", html)
+                Assert.Equal("We receive teh mail, Qzxv recieved tehx" & vbLf, beforeDelete)
                 Assert.Equal("We receive  mail, Qzxv recieved tehx" & vbLf, plain)
             End Sub)
     End Sub

@@ -152,13 +152,13 @@ Public Class UtilityTests
         Run(Sub()
                 Dim f = MainWindow()
                 Open(f, AddressTests.List("list.csv", 25))
-                For i = 1 To 85
+                For i = 1 To 185
                     f.UtilDataGrid.Rows.Add("Typed" & i, If(i = 1, Nothing, "typed" & i & "@p.test"))
                 Next
                 Click(f, "btnPrint_Click")
                 Dim p = Application.OpenForms.OfType(Of frmPrintPreview).Single()
                 Application.DoEvents()
-                Assert.Equal({2, 2}, {p.iPages, p.mTotalPages}) ' 59 rows a page
+                Assert.Equal({4, 4}, {p.iPages, p.mTotalPages}) ' 59 rows a page
                 Dim doc = p.ppv.Document
                 Dim report = DirectCast(Field(doc, "PrintPage"), [Delegate]).GetInvocationList()(0).Target
                 Dim rowsDone As New List(Of Integer)
@@ -173,11 +173,11 @@ Public Class UtilityTests
                 Dim zoom = p.ppv.Zoom
                 Click(p, "cmdZoomIn_Click")
                 Assert.True(p.ppv.Zoom > zoom)
+                p.cboView.SelectedIndex = 1
+                Click(p, "NextClick") ' past the two pages in view
+                Assert.Equal(2, p.ppv.StartPage)
                 p.cboView.SelectedIndex = 2
                 Assert.Equal(4, p.ppv.Columns * p.ppv.Rows)
-                p.cboView.SelectedIndex = 1
-                Click(p, "NextClick") ' both pages are in view already
-                Assert.Equal(0, p.ppv.StartPage)
                 Dim pdfs = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
                 Dim printed = If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs).Length, 0)
                 Click(p, "PrintClick")
