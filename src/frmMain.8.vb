@@ -140,6 +140,7 @@ Partial Public Class frmMain
             sw.Close()
             Saved()
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             ErrorMsg("Error saving history!")
         End Try
 
