@@ -2,7 +2,7 @@ Public Class Alert
     ''' <summary>
     ''' The balloon's built-in close button is hidden, so cmdOk and cmdExit close it.
     ''' </summary>
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
+    Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         Me.Close()
     End Sub
 

@@ -6,20 +6,17 @@ Public Class Question
     Public bNo As Boolean = False
     Public bCancel As Boolean = False
 
-    ''' <summary>
-    ''' This handler is wired to cmdYes by its Handles clause, despite its name.
-    ''' </summary>
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdYes.Click
+    Private Sub cmdYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdYes.Click
         bYes = True
         Me.Close()
     End Sub
 
-    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNo.Click
+    Private Sub cmdNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNo.Click
         bNo = True
         Me.Close()
     End Sub
 
-    Private Sub ButtonX1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         bCancel = True
         Me.Close()
     End Sub

@@ -11,7 +11,7 @@ Public Class frmEditor
     ''' <summary>
     ''' In preview mode closing never prompts and never writes back to the main window.
     ''' </summary>
-    Private Sub frmPreview_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmEditor_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             If Not bPreview Then
                 ' The prompt appears only when the text differs from what was loaded and the
@@ -45,7 +45,7 @@ Public Class frmEditor
         End Try
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmEditor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         AddHandler Editor.Exit.Click, AddressOf btnExit_Click
         AddHandler Editor.SaveNew.Click, AddressOf NewSave
         Dim i As Integer
@@ -123,7 +123,7 @@ Public Class frmEditor
 #End Region
 
 
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImageLink.Click
+    Private Sub btnImageLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImageLink.Click
         Dim frmIMG As New frmIMG
         Dim sURL As String
         Dim ImageLink As String

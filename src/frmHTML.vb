@@ -72,7 +72,7 @@ Public Class frmHTML
 
    End Sub
 
-   Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+   Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
       ' Save the design
       sHTML = Me.RTB.Text
       ' Cleared before Close so FormClosing does not ask again for text already stored.
@@ -82,7 +82,7 @@ Public Class frmHTML
    End Sub
 
 
-   Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+   Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
       ' Close the form
       Me.Close()
    End Sub
@@ -91,7 +91,7 @@ Public Class frmHTML
    ''' Both combos share this handler. If either has no selection, the index is -1 and the throw is
    ''' ignored, leaving the font unchanged.
    ''' </summary>
-   Private Sub ComboBoxItem1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFont.SelectedIndexChanged, cboSize.SelectedIndexChanged
+   Private Sub cboFont_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFont.SelectedIndexChanged, cboSize.SelectedIndexChanged
       Try
          ' Set the font
          Me.RTB.Font = New System.Drawing.Font(Me.cboFont.Items.Item(Me.cboFont.SelectedIndex).ToString, CInt(Me.cboSize.Items.Item(Me.cboSize.SelectedIndex).ToString), FontStyle.Regular)

@@ -12,7 +12,7 @@ Public Class frmIMG
         txtURL.Text = Clipboard.GetText
     End Sub
 
-    Private Sub TextBoxX1_ButtonCustomClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtURL.ButtonCustomClick
+    Private Sub txtURL_ButtonCustomClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtURL.ButtonCustomClick
         If gsImageURL = "" Then gsImageURL = "www.bing.com"
         System.Diagnostics.Process.Start(gsImageURL)
     End Sub
@@ -57,7 +57,7 @@ Public Class frmIMG
         End Try
     End Sub
 
-    Private Sub WidthChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ipWidth.ValueChanged
+    Private Sub ipWidth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ipWidth.ValueChanged
         'maintain ratio
         If bAuto = False Then
             If chkRatio.Checked = True AndAlso bLoaded = True Then

@@ -17,7 +17,7 @@ Partial Class frmMain
     Friend WithEvents btnSaveLog As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btnClearLog As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents LabelItem2 As DevComponents.DotNetBar.LabelItem
-    Private WithEvents oDo As DevComponents.Instrumentation.GaugeControl
+    Private WithEvents gCounter As DevComponents.Instrumentation.GaugeControl
     Friend WithEvents GroupPanel8 As DevComponents.DotNetBar.Controls.GroupPanel
     Private WithEvents gTotalMsgs As DevComponents.Instrumentation.GaugeControl
     Friend WithEvents Panel As DevComponents.DotNetBar.Controls.GroupPanel

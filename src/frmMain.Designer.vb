@@ -106,7 +106,7 @@ Partial Class frmMain
         Me.chkMessage = New DevComponents.DotNetBar.StepItem()
         Me.chkSettings = New DevComponents.DotNetBar.StepItem()
         Me.GroupPanel4 = New DevComponents.DotNetBar.Controls.GroupPanel()
-        Me.oDo = New DevComponents.Instrumentation.GaugeControl()
+        Me.gCounter = New DevComponents.Instrumentation.GaugeControl()
         Me.GroupPanel8 = New DevComponents.DotNetBar.Controls.GroupPanel()
         Me.gTotalMsgs = New DevComponents.Instrumentation.GaugeControl()
         Me.Panel = New DevComponents.DotNetBar.Controls.GroupPanel()
@@ -1013,21 +1013,21 @@ Partial Class frmMain
         '
         'GroupPanel4
         '
-        Me.GroupPanel4.Controls.Add(Me.oDo)
+        Me.GroupPanel4.Controls.Add(Me.gCounter)
         Me.GroupPanel4.Location = New System.Drawing.Point(0, 100)
         Me.GroupPanel4.Name = "GroupPanel4"
         Me.GroupPanel4.Size = New System.Drawing.Size(210, 150)
         Me.GroupPanel4.TabIndex = 1
         Me.GroupPanel4.Text = "Sent"
         '
-        'oDo
+        'gCounter
         '
         NumericIndicator1.Name = "Indicator1"
-        Me.oDo.GaugeItems.Add(NumericIndicator1)
-        Me.oDo.Location = New System.Drawing.Point(8, 8)
-        Me.oDo.Name = "oDo"
-        Me.oDo.Size = New System.Drawing.Size(190, 110)
-        Me.oDo.TabIndex = 0
+        Me.gCounter.GaugeItems.Add(NumericIndicator1)
+        Me.gCounter.Location = New System.Drawing.Point(8, 8)
+        Me.gCounter.Name = "gCounter"
+        Me.gCounter.Size = New System.Drawing.Size(190, 110)
+        Me.gCounter.TabIndex = 0
         '
         'GroupPanel8
         '

@@ -47,7 +47,7 @@ Partial Public Class frmMain
                     End If
                 Next
 
-                oCounter = oDo.GaugeItems(0)
+                oCounter = gCounter.GaugeItems(0)
                 oCounter.Value = 0
                 oTotalMsg = gTotalMsgs.GaugeItems(0)
                 oErrors = gErrors.GaugeItems(0)
@@ -212,12 +212,12 @@ Partial Public Class frmMain
 
                         Me.Cursor = Cursors.Default
 
-                        ' This must run before SetFoo, which pre-selects the column found here in
+                        ' This must run before SetKeyColumns, which pre-selects the column found here in
                         ' giEmail.
                         FindKeyColumns(DataGrid)
 
                         btnColumns.Enabled = True
-                        SetFoo()
+                        SetKeyColumns()
 
                         oTotalMsg.Value = iTotalAdd
 
@@ -252,9 +252,9 @@ Partial Public Class frmMain
 
 
     End Sub
-    Private Sub SetFoo()
+    Private Sub SetKeyColumns()
         Dim intCols As Integer
-        Dim oFoo As New frmKeyCols
+        Dim oKeyCols As New frmKeyCols
         Dim oCheck As CheckBoxItem
 
 
@@ -279,15 +279,15 @@ Partial Public Class frmMain
 
                 If intCols = giEmail Then oCheck.Checked = True
 
-                oFoo.ipEmail.Items.Add(oCheck)
+                oKeyCols.ipEmail.Items.Add(oCheck)
 
                 If DataGrid.Columns(intCols).HeaderText.ToUpper = "ATTACH" Then iAttach = intCols
             Next
 
             Me.Cursor = Cursors.Default
 
-            oFoo.ShowDialog()
-            oFoo.Dispose()
+            oKeyCols.ShowDialog()
+            oKeyCols.Dispose()
 
         Catch ex As Exception
 

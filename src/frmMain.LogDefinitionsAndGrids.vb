@@ -12,7 +12,7 @@ Partial Public Class frmMain
 
 #Region " Windows Code "
     Private Sub btnColumns_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnColumns.Click
-        SetFoo()
+        SetKeyColumns()
     End Sub
 
     Private Sub cmdSaveLog_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveLog.Click
@@ -74,7 +74,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Handles CheckedChanged, so it runs both when HTML is chosen and when it is cleared.
     ''' </summary>
-    Private Sub radHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radHTML.CheckedChanged
+    Private Sub radHTML_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radHTML.CheckedChanged
         If Not radHTML.Checked Then
             RTB.Visible = False
             ' The plain text box takes the rich text box's position and size, so both formats use
@@ -414,7 +414,7 @@ Partial Public Class frmMain
 
 #Region " DatagridView Column Level Functions. "
 
-    Private Sub DataGridView1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGrid.MouseDown
+    Private Sub DataGrid_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGrid.MouseDown
         Dim oHit As DataGridView.HitTestInfo
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
@@ -434,7 +434,7 @@ Partial Public Class frmMain
         bChanged = True
     End Sub
 
-    Private Sub UtilDataGridView1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles UtilDataGrid.MouseDown
+    Private Sub UtilDataGrid_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles UtilDataGrid.MouseDown
         Dim oHit As DataGridView.HitTestInfo
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
@@ -505,7 +505,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnErrorRows.Click
+    Private Sub btnErrorRows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnErrorRows.Click
         'Saves error rows of log table to TAB-DELIMITED text file        
         Dim i As Integer, j As Integer = 0
         Dim sRow As String = ""
@@ -554,10 +554,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    ''' <summary>
-    ''' Handles Resize, so this runs on every size change, not only when a drag ends.
-    ''' </summary>
-    Private Sub frmMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelSettings.Left = Me.Width / 2 - PanelSettings.Width / 2
         ' Centres each panel, raised 20 pixels. The Double results are rounded to Integer on
         ' assignment.

@@ -297,7 +297,7 @@ Partial Public Class frmMain
         ResetMerge()
         btnUtilClose.Enabled = False
     End Sub
-    Private Sub ButtonX1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         Help.ShowHelp(Me.Parent, Application.StartupPath & "\ezMailer.chm")
     End Sub
     Private Sub btnCloseMsg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseMsg.Click

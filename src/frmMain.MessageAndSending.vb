@@ -5,7 +5,7 @@ Partial Public Class frmMain
     Inherits DevComponents.DotNetBar.Metro.MetroForm
 
 
-    Private Sub ButtonX8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMsgOk.Click
+    Private Sub btnMsgOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMsgOk.Click
         Dim bResult As Boolean = True
 
         Try
@@ -34,7 +34,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ButtonX7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddOk.Click
+    Private Sub btnAddOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddOk.Click
         Dim iCount As Integer = 0
         Dim bResult As Boolean = True
 
@@ -60,7 +60,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ButtonX6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettingsOk.Click
+    Private Sub btnSettingsOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettingsOk.Click
         Dim bResult As Boolean = True
 
         If radPassword.Checked Then
@@ -83,7 +83,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ButtonX9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddAttachment.Click
+    Private Sub cmdAddAttachment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddAttachment.Click
         Dim sFilter As String
 
         Try
@@ -113,7 +113,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ButtonX10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteAttachment.Click
+    Private Sub cmdDeleteAttachment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteAttachment.Click
         If YesNo("Delete attachment?") = Windows.Forms.DialogResult.Yes Then
             Try
                 If cboAttachments.Items.Count > 0 Then

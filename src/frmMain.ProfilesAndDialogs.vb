@@ -146,7 +146,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ButtonItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
+    Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         With New Reporter
             .DataGrid = HistoryGrid
             .ReportTitle = "History"

@@ -83,7 +83,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub cmColumns_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cmUtils.ItemClicked
+    Private Sub cmUtils_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cmUtils.ItemClicked
 
         Select Case e.ClickedItem.ToString
             Case "Proper Capitalization"
@@ -578,7 +578,7 @@ Partial Public Class frmMain
     End Function
 
 
-    Private Sub txtFind_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFind.KeyDown
+    Private Sub txtFind_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFind.KeyDown
         If e.KeyData = Keys.Enter Then
 
             Dim iRow As Integer

@@ -99,7 +99,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private bReadDef As Boolean
     ''' <summary>
-    ''' The ATTACH column, or -1 for none until SetFoo finds one (unattended runs never do).
+    ''' The ATTACH column, or -1 for none until SetKeyColumns finds one (unattended runs never do).
     ''' </summary>
     Private iAttach As Integer = -1
 

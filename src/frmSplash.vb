@@ -3,7 +3,7 @@ Public Class frmSplash
     ''' <summary>
     ''' Activated can fire more than once; each firing waits, then closes.
     ''' </summary>
-    Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmSplash_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         ' wait 3 sec
         Wait(3000, False)

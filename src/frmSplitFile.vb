@@ -1,7 +1,7 @@
 Public Class frmSplitFile
     Public bCancel As Boolean = False
 
-    Private Sub txtBaseFile_ButtonCustomClick(sender As Object, e As System.EventArgs) Handles txtFolder.ButtonCustomClick
+    Private Sub txtFolder_ButtonCustomClick(sender As Object, e As System.EventArgs) Handles txtFolder.ButtonCustomClick
         FBD.SelectedPath = gsLastDir & "\"
         FBD.Description = "Select folder where the split files will be placed."
         If FBD.ShowDialog() <> DialogResult.OK Then Exit Sub

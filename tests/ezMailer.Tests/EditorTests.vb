@@ -68,7 +68,7 @@ Public Class EditorTests
                 Dim html As String = Nothing
                 Dim f = NewHtml("Pictures",
                     Sub(ed)
-                        Click(ed, "ButtonX1_Click")
+                        Click(ed, "btnImageLink_Click")
                         Click(ed, "btnBreak_Click")
                         Click(ed, "btnTable_Click")
                         html = ed.Editor.BodyHtml
@@ -132,7 +132,7 @@ Public Class EditorTests
                         Click(h, "btnPreview_Click")
                         Assert.Contains("Edited", h.WB.DocumentText)
                         Reply = "No"
-                        Click(h, If(round = 1, "cmdOK_Click", "cmdCancel_Click"))
+                        Click(h, If(round = 1, "btnSave_Click", "btnCancel_Click"))
                     End Sub)
                 Click(f, "cmdNew_Click")
                 Check()

@@ -18,7 +18,7 @@ Public Class LogHistoryTests
                 Files.Enqueue(IO.Path.Combine(dir, "run.log"))
                 Click(f, "cmdSaveLog_Click")
                 Files.Enqueue(IO.Path.Combine(dir, "errors.txt"))
-                Click(f, "ButtonItem1_Click")
+                Click(f, "btnErrorRows_Click")
                 Assert.Equal({"Name" & vbTab & "EMail" & vbTab & "ezMailer Status",
                               "Ann" & vbTab & "ann@log.test" & vbTab & "Sent",
                               "Bob" & vbTab & "bob@log.test" & vbTab & "ERROR:  refused",

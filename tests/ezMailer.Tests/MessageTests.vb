@@ -138,20 +138,20 @@ Public Class MessageTests
                 Dim f = MainWindow()
                 For Each path In {a, b}
                     Files.Enqueue(path)
-                    Click(f, "ButtonX9_Click")
+                    Click(f, "cmdAddAttachment_Click")
                 Next
                 Using lock As New IO.FileStream(a, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
                     Files.Enqueue(a)
-                    Click(f, "ButtonX9_Click")
+                    Click(f, "cmdAddAttachment_Click")
                 End Using
                 Assert.Contains("File is open in another program!", Said)
                 Assert.Equal({a, b}, f.cboAttachments.Items.Cast(Of String))
                 f.cboAttachments.SelectedIndex = 1
                 Reply = "No"
-                Click(f, "ButtonX10_Click")
+                Click(f, "cmdDeleteAttachment_Click")
                 Assert.Equal(2, f.cboAttachments.Items.Count)
                 Reply = "Yes"
-                Click(f, "ButtonX10_Click")
+                Click(f, "cmdDeleteAttachment_Click")
                 Assert.Equal({a}, f.cboAttachments.Items.Cast(Of String))
             End Sub)
     End Sub
@@ -166,15 +166,15 @@ Public Class MessageTests
                 Assert.Equal("", f.txtSubject.Text)
                 Assert.False(f.btnCloseMsg.Enabled)
                 f.txtSubject.Text = "Offer"
-                Click(f, "ButtonX8_Click")
+                Click(f, "btnMsgOk_Click")
                 f.radText.Checked = True
                 f.txtMessage.Text = "Hi"
                 f.txtSubject.Text = "  "
-                Click(f, "ButtonX8_Click")
+                Click(f, "btnMsgOk_Click")
                 Assert.Equal({"Subject/Message is blank!", "Subject/Message is blank!"}, Said)
                 Assert.NotSame(f.tabSettings, f.TabControl1.SelectedTab)
                 f.txtSubject.Text = "Offer"
-                Click(f, "ButtonX8_Click")
+                Click(f, "btnMsgOk_Click")
                 Assert.Same(f.tabSettings, f.TabControl1.SelectedTab)
             End Sub)
     End Sub

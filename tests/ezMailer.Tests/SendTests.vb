@@ -3,13 +3,13 @@ Public Class SendTests
     ''' <summary>A window with a list, a text message and this machine's SMTP server, ready to Start.</summary>
     Private Shared Function Ready(f As frmMain, list As String) As frmMain
         AddressTests.Open(f, list)
-        Click(f, "ButtonX7_Click")
+        Click(f, "btnAddOk_Click")
         f.radText.Checked = True
         f.txtSubject.Text = "Hello"
         f.txtMessage.Text = "Dear %Name%,"
-        Click(f, "ButtonX8_Click")
+        Click(f, "btnMsgOk_Click")
         UseIn(f)
-        Click(f, "ButtonX6_Click")
+        Click(f, "btnSettingsOk_Click")
         Return f
     End Function
 

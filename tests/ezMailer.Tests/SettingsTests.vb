@@ -6,11 +6,11 @@ Public Class SettingsTests
                 Dim f = MainWindow()
                 f.radPassword.Checked = True
                 Assert.False(f.radNone.Checked)
-                Click(f, "ButtonX6_Click")
+                Click(f, "btnSettingsOk_Click")
                 Assert.Contains("Username and Password required.", Said)
                 f.txtUsername.Text = "user"
                 f.txtPassword.Text = "secret"
-                Click(f, "ButtonX6_Click")
+                Click(f, "btnSettingsOk_Click")
                 Assert.Same(f.tabSend, f.TabControl1.SelectedTab)
             End Sub)
     End Sub

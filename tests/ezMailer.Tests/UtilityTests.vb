@@ -12,8 +12,8 @@ Public Class UtilityTests
 
     Private Shared Sub Menu(f As frmMain, col As Integer, item As ToolStripItem)
         Dim cell = f.UtilDataGrid.GetCellDisplayRectangle(col, -1, False)
-        Click(f, "UtilDataGridView1_MouseDown", New MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0))
-        Click(f, "cmColumns_ItemClicked", New ToolStripItemClickedEventArgs(item))
+        Click(f, "UtilDataGrid_MouseDown", New MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0))
+        Click(f, "cmUtils_ItemClicked", New ToolStripItemClickedEventArgs(item))
         f.cmUtils.Close()
     End Sub
 
@@ -81,7 +81,7 @@ Public Class UtilityTests
                 OnDialog = Function(d) MessageTests.Once(Of frmSplitFile)(d,
                     Sub(s)
                         s.txtFolder.Text = outDir
-                        Click(s, "txtBaseFile_ButtonCustomClick") ' the folder dialog, cancelled
+                        Click(s, "txtFolder_ButtonCustomClick") ' the folder dialog, cancelled
                         Assert.Equal(outDir, s.txtFolder.Text)
                         s.txtBaseName.Text = "part"
                         s.cboRecords.SelectedIndex = 0
@@ -186,7 +186,7 @@ Public Class UtilityTests
                     Threading.Thread.Sleep(200)
                 Next
                 Assert.Equal(printed + 1, IO.Directory.GetFiles(pdfs).Length)
-                Click(p, "cmdClose_Click")
+                Click(p, "cmdExit_Click")
             End Sub)
     End Sub
 End Class
