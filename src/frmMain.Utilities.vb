@@ -218,11 +218,11 @@ Partial Public Class frmMain
                 Next
 
                 Me.Cursor = Cursors.Default
-                Info("Finished" & ChrW(13) & ChrW(10) & k & " Created", False)
+                Info("Finished" & vbCrLf & k & " Created", False)
 
             Catch ex As Exception
                 Me.Cursor = Cursors.Default
-                ErrorMsg("Error occurred writing to disk - make sure you have" & ChrW(13) & ChrW(10) & "write privileges in selected folder!")
+                ErrorMsg("Error occurred writing to disk - make sure you have" & vbCrLf & "write privileges in selected folder!")
             End Try
         End If
 
@@ -244,7 +244,7 @@ Partial Public Class frmMain
             If bCSV = True Then
                 sLine = sLine & """" & UtilDataGrid.Columns(i).HeaderText & ""","
             Else
-                sLine = sLine & UtilDataGrid.Columns(i).HeaderText & ChrW(9)
+                sLine = sLine & UtilDataGrid.Columns(i).HeaderText & vbTab
             End If
         Next
         ' This drops the trailing comma or tab.
@@ -258,7 +258,7 @@ Partial Public Class frmMain
                     If bCSV = True Then
                         sLine = sLine & """" & CStr(UtilDataGrid.Rows(iSplitRow).Cells(i).Value) & ""","
                     Else
-                        sLine = sLine & CStr(UtilDataGrid.Rows(iSplitRow).Cells(i).Value) & ChrW(9)
+                        sLine = sLine & CStr(UtilDataGrid.Rows(iSplitRow).Cells(i).Value) & vbTab
                     End If
                 Next
                 sw.WriteLine(sLine.Substring(0, sLine.Length - 1))
@@ -305,7 +305,7 @@ Partial Public Class frmMain
                     If sExt = "CSV" Then
                         sVal = sVal & """" & UtilDataGrid.Columns(i).HeaderText & ""","
                     Else
-                        sVal = sVal & UtilDataGrid.Columns(i).HeaderText & ChrW(9)
+                        sVal = sVal & UtilDataGrid.Columns(i).HeaderText & vbTab
                     End If
                 Next
                 sw.WriteLine(sVal.Substring(0, sVal.Length - 1))
@@ -328,7 +328,7 @@ Partial Public Class frmMain
                             If sExt = "CSV" Then
                                 sVal = sVal & """" & sTemp & ""","
                             Else
-                                sVal = sVal & sTemp & ChrW(9)
+                                sVal = sVal & sTemp & vbTab
                             End If
                         Next
                         sw.WriteLine(sVal.Substring(0, sVal.Length - 1))
@@ -343,7 +343,7 @@ Partial Public Class frmMain
             End If
         Catch ex As Exception
             If sw IsNot Nothing Then sw.Close()
-            ErrorMsg("Error occurred writing to disk - make sure you have" & ChrW(13) & ChrW(10) & "write privileges in selected folder!")
+            ErrorMsg("Error occurred writing to disk - make sure you have" & vbCrLf & "write privileges in selected folder!")
         End Try
 
 
@@ -357,7 +357,7 @@ Partial Public Class frmMain
         ' The log is cleared before filtering, so it can be saved first. Cancel stops without
         ' filtering.
         If LogGrid.RowCount > 0 Then
-            dr = YesNo("Program Log will be cleared!" & ChrW(13) & ChrW(10) & "Save Program Log?")
+            dr = YesNo("Program Log will be cleared!" & vbCrLf & "Save Program Log?")
             If dr = Windows.Forms.DialogResult.Yes Then
                 cmdSaveLog_Click(Nothing, Nothing)
             ElseIf dr = Windows.Forms.DialogResult.Cancel Then
