@@ -303,7 +303,7 @@ Partial Public Class frmMain
         Dim TextFieldParser1 As FileIO.TextFieldParser
         Dim sr As StreamReader = New StreamReader(sfile)
         Dim sLine As String = ""
-        Dim cDelimeter As Char
+        Dim cDelimiter As Char
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -313,12 +313,12 @@ Partial Public Class frmMain
             sLine = sr.ReadLine
             ' The reader is closed before TextFieldParser opens the same file.
             sr.Close()
-            cDelimeter = IIf(sLine.IndexOf(vbTab) <> -1, vbTab, ",")
+            cDelimiter = IIf(sLine.IndexOf(vbTab) <> -1, vbTab, ",")
 
             TextFieldParser1 = New FileIO.TextFieldParser(sfile)
             Using TextFieldParser1
                 TextFieldParser1.TextFieldType = FileIO.FieldType.Delimited
-                TextFieldParser1.SetDelimiters(cDelimeter)
+                TextFieldParser1.SetDelimiters(cDelimiter)
                 FileRow = TextFieldParser1.ReadFields
 
                 If bheaderrow Then

@@ -239,7 +239,7 @@ Partial Public Class frmMain
         Dim iNewWait As Integer
         Dim sBody As String
         Dim sAttachments As String = ""
-        Dim sPainTextBody As String
+        Dim sPlainTextBody As String
         Dim ex As Exception
         Dim sAttachNames As String
         Dim sAttach As String
@@ -320,7 +320,7 @@ Partial Public Class frmMain
                                 ' In HTML mode a plain-text alternative is merged separately from
                                 ' the browser body's inner text. Text mode sends an empty
                                 ' alternative.
-                                sPainTextBody = Merge(iGridRow, Me.RTB.Document.Body.InnerText)
+                                sPlainTextBody = Merge(iGridRow, Me.RTB.Document.Body.InnerText)
                                 If bIsDemo Then
                                     sBody = sBody.Replace("</BODY>", "<P>Sent using DraviVel ezMailer Version 2.10 Trial Edition</P></BODY>")
                                 End If
@@ -331,7 +331,7 @@ Partial Public Class frmMain
                                     sBody += "Sent using DraviVel ezMailer Version 2.10 Trial Edition"
                                     sBody += ControlChars.CrLf
                                 End If
-                                sPainTextBody = ""
+                                sPlainTextBody = ""
                             End If
 
                             sAttach = ""
@@ -343,7 +343,7 @@ Partial Public Class frmMain
                             ' is missing. That row is then not sent, because ChkForAttach has
                             ' already counted it as an error.
                             If Not bAttachNotFound Then
-                                SendEMail(DataGrid.Rows(iGridRow).Cells(giEmail).Value.ToString, "", txtSubject.Text, sBody, sAttachments & sAttach, sPainTextBody)
+                                SendEMail(DataGrid.Rows(iGridRow).Cells(giEmail).Value.ToString, "", txtSubject.Text, sBody, sAttachments & sAttach, sPlainTextBody)
                                 iCount += 1
                                 iRow += 1
                                 If Not gbAuto Then

@@ -4,7 +4,7 @@ Imports DevComponents.DotNetBar
 Public Class frmPrintPreview
     Public bUseLegal As Boolean = False
 
-    Private mVisibilePages As Integer = 1
+    Private mVisiblePages As Integer = 1
     Public mTotalPages As Integer = 0
     Dim iZoom As Integer = 100
     Public bUseDefaultPrinter As Boolean = False
@@ -51,14 +51,14 @@ Public Class frmPrintPreview
         ' p is pulled back to 4.
         Dim p As Integer = ppv.StartPage
         Try
-            p = p + mVisibilePages
+            p = p + mVisiblePages
 
             If p < 0 Then
                 p = 0
             End If
 
             If p > mTotalPages - 1 Then
-                p = mTotalPages - mVisibilePages
+                p = mTotalPages - mVisiblePages
             End If
 
             ppv.StartPage = p
@@ -70,14 +70,14 @@ Public Class frmPrintPreview
     Private Sub PreviousClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrevious.Click
         Dim p As Integer = ppv.StartPage
         Try
-            p = p - mVisibilePages
+            p = p - mVisiblePages
 
             If p < 0 Then
                 p = 0
             End If
 
             If p > mTotalPages - 1 Then
-                p = mTotalPages - mVisibilePages
+                p = mTotalPages - mVisiblePages
             End If
 
             ppv.StartPage = p
@@ -174,15 +174,15 @@ Public Class frmPrintPreview
             Case 0
                 ppv.Rows = 1
                 ppv.Columns = 1
-                mVisibilePages = 1
+                mVisiblePages = 1
             Case 1
                 ppv.Rows = 1
                 ppv.Columns = 2
-                mVisibilePages = 2
+                mVisiblePages = 2
             Case 2
                 ppv.Rows = 2
                 ppv.Columns = 2
-                mVisibilePages = 4
+                mVisiblePages = 4
         End Select
     End Sub
 
