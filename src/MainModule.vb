@@ -36,7 +36,6 @@ Module MainModule
     Public gsMyDocuments As String
     <STAThread()> _
     Public Sub Main(ByVal args() As String)
-        Dim msg As String = ""
         Dim objCurrentDomain As AppDomain = System.AppDomain.CurrentDomain
         Dim appPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DraviVel\ezMailer"
 
@@ -118,11 +117,6 @@ Module MainModule
 
     Private Sub ReadINI()
         Dim sSql As String = "SELECT * FROM Config WHERE AppUser=@AppUser"
-        Dim iLeft As Integer
-        Dim iTop As Integer
-        Dim iWidth As Integer
-        Dim iHeight As Integer
-        Dim iState As Integer
         Dim ds As New DataSet
 
         Try
@@ -156,10 +150,6 @@ Module MainModule
 
     Public Sub SaveWinState(ByVal iSet As Integer)
         Dim sSql As String
-        Dim iLeft As Integer
-        Dim iTop As Integer
-        Dim iWidth As Integer
-        Dim iHeight As Integer
         Dim iState As Integer
         Dim cmd As New SQLiteCommand
         Dim ds As New DataSet
@@ -296,7 +286,6 @@ Module MainModule
         Dim sTo As String()
         Dim message As System.Net.Mail.MailMessage
         Dim sUser As Net.NetworkCredential
-        Dim sMan As SmtpDeliveryMethod
         Try
             message = New System.Net.Mail.MailMessage()
             sTo = Split(strTo, ",")
@@ -385,8 +374,7 @@ Module MainModule
 
             ' The message is passed as user state so the completion handler can read its
             ' recipients.
-            Dim userState As Object = message
-            SMTP.SendAsync(message, userState)
+            SMTP.SendAsync(message, message)
             iMsgCtr += 1
         Catch ex As Exception
 
@@ -449,10 +437,8 @@ Module MainModule
     Public Function Encrypt(ByVal sData As String) As String
         Try
 
-            Dim bytesToEncode As Byte() = New Byte(sData.Length - 1) {}
-            bytesToEncode = System.Text.Encoding.UTF8.GetBytes(sData)
-            Dim encodedText As String = Convert.ToBase64String(bytesToEncode)
-            Encrypt = encodedText
+            Dim bytesToEncode As Byte() = System.Text.Encoding.UTF8.GetBytes(sData)
+            Encrypt = Convert.ToBase64String(bytesToEncode)
 
         Catch ex As Exception
             Throw New Exception("Error in base64Encode" + ex.Message)
@@ -490,14 +476,11 @@ Module MainModule
         Dim sFields() As String
         Dim iCol As Integer
         Dim i As Integer
-        Dim sKey As String
-        Dim msg As String = ""
 
         i = BinarySearch(sEmail, DataGrid)
         ' ReDim takes an upper bound, so this leaves one spare slot. With 3 columns the indexes
         ' are 0 to 3, and sMsg goes in slot 3.
         ReDim sFields(DataGrid.ColumnCount)
-        sKey = ""
         Try
 
 

@@ -119,10 +119,8 @@ Public Class Reporter
 
 		Dim sF As New StringFormat
 		Dim f As Font = IIf(cvbCondensed, f9, f10)
-		Dim sLine As String = ""
 
 		Dim iCount As Integer
-		Dim iScrap As Integer
 
 		Dim iLine As String
 
@@ -182,8 +180,6 @@ Public Class Reporter
 
   Public Sub PrintReport()
     Dim pS As New PrinterSettings
-    Dim oDialog As New PrintDialog
-    Dim oReport As New Reporter
     Dim iLineLen As Integer = 50
 
     Dim pD As New PrintDocument
@@ -247,9 +243,7 @@ Public Class Reporter
   Private Sub PrintPageL(ByVal args As System.Drawing.Printing.PrintPageEventArgs)
 
     Dim rectF1 As RectangleF
-    Dim f9x As Font = f9
     Dim sF As New StringFormat
-    Dim SizeF1 As New SizeF
 		Dim gr As Graphics
 		gr = frmMain.CreateGraphics()
 

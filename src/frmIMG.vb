@@ -2,7 +2,6 @@ Imports System.Net
 
 Public Class frmIMG
 
-    Private dWRatio As Double
     Private dHRatio As Double
     Private bLoaded As Boolean
     Private bAuto As Boolean

@@ -186,13 +186,12 @@ Partial Public Class frmMain
         'Reads definition file (INI file) and populates form.
         Dim i As Integer
         Dim sAttachment() As String
-        Dim sDef As String = sFile
         Dim oINI As IniFile = New IniFile
         Dim sAttachments As String = ""
 
-        If File.Exists(sDef) Then
+        If File.Exists(sFile) Then
             Try
-                oINI.Load(sDef)
+                oINI.Load(sFile)
 
                 'Get EMail settings
                 txtSMTP.Text = oINI.GetKeyValue("EMail", "SMTP").Trim
@@ -234,7 +233,7 @@ Partial Public Class frmMain
                 txtSubject.Text = oINI.GetKeyValue("Message", "Subject")
                 txtSubject.Text = txtSubject.Text.Replace("""", "")
                 lblFileName.Text = oINI.GetKeyValue("Message", "File")
-                radHTML.Checked = CStr(oINI.GetKeyValue("Message", "Format")) = 1
+                radHTML.Checked = oINI.GetKeyValue("Message", "Format") = 1
                 radText.Checked = Not radHTML.Checked
                 chkDelivery.Checked = IIf(oINI.GetKeyValue("Message", "Delivery") = "True", True, False)
                 chkNonDelivery.Checked = IIf(oINI.GetKeyValue("Message", "NonDelivery") = "True", True, False)
@@ -262,7 +261,7 @@ Partial Public Class frmMain
             End Try
         Else
             gbAutoError = True
-            LogError(sDef & " Not Found!")
+            LogError(sFile & " Not Found!")
         End If
     End Sub
 

@@ -35,7 +35,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnAddOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddOk.Click
-        Dim iCount As Integer = 0
         Dim bResult As Boolean = True
 
         bResult = DataGrid.RowCount > 0
@@ -84,7 +83,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cmdAddAttachment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddAttachment.Click
-        Dim sFilter As String
 
         Try
 
@@ -207,7 +205,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Function GetTitle(ByVal sDoc As String) As String
         Dim sTitle As String = ""
-        Dim i As Integer
         Try
             sTitle = sDoc
             If sTitle.IndexOf("<TITLE>") <> -1 Then
@@ -234,14 +231,12 @@ Partial Public Class frmMain
         Dim iMod As Integer
         Dim iCount As Integer = 0
         Dim bIsError As Boolean = False
-        Dim bAddToLog As Boolean = True
         Dim iWait As Integer
         Dim iNewWait As Integer
         Dim sBody As String
         Dim sAttachments As String = ""
         Dim sPlainTextBody As String
         Dim ex As Exception
-        Dim sAttachNames As String
         Dim sAttach As String
 
         ' Sorting, the log prompt and CloneGrid run only on a fresh manual start. Sorting again on
