@@ -212,8 +212,8 @@ Partial Public Class frmMain
 
                         Me.Cursor = Cursors.Default
 
-                        ' This must run before SetKeyColumns, which pre-selects the column found here in
-                        ' giEmail.
+                        ' This must run before SetKeyColumns, which pre-selects the column found
+                        ' here in giEmail.
                         FindKeyColumns(DataGrid)
 
                         btnColumns.Enabled = True
