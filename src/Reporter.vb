@@ -212,6 +212,7 @@ Public Class Reporter
 
     pD.PrinterSettings = pS
     pD.PrinterSettings.DefaultPageSettings.Landscape = True
+    pD.DefaultPageSettings.Landscape = True
     If cvbPrintGrid Then
       ' Legal size is 8.5 x 14 inches in hundredths of an inch; in landscape the usable right edge
       ' moves out to 1360.

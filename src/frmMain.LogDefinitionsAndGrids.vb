@@ -210,6 +210,10 @@ Partial Public Class frmMain
                 If gsPassword.Trim <> "" Then gsPassword = Decrypt(gsPassword)
                 txtPassword.Text = gsPassword
 
+                'Get image and HTML guide URLs
+                txtImageURL.Text = oINI.GetKeyValue("Images", "URL")
+                txtHTMLURL.Text = oINI.GetKeyValue("HTML Guide", "URL")
+
                 'Get Batch settings
                 Try
                     ' A missing, non-numeric or out-of-range index lands in the Catch, and both
@@ -290,7 +294,8 @@ Partial Public Class frmMain
             Else
                 ErrorMsg("File is open in another program!")
             End If
-            gsLastDir = IO.Path.GetDirectoryName(oFD.FileName)
+            ' A definition that failed to load leaves no message file name here.
+            If oFD.FileName <> "" Then gsLastDir = IO.Path.GetDirectoryName(oFD.FileName)
         End If
     End Sub
 

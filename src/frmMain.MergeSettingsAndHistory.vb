@@ -279,10 +279,11 @@ Partial Public Class frmMain
 
         If bChanged Then
             sResult = YesNo("Save changes?")
-            ' Yes saves and then closes, and No discards the changes. Cancel leaves the list open
-            ' and keeps it flagged as changed.
+            ' Yes saves and then closes, and No discards the changes. Cancel, or a save that was
+            ' cancelled or failed, leaves the list open and keeps it flagged as changed.
             If sResult = Windows.Forms.DialogResult.Yes Then
                 btnUtilSave_Click(Nothing, Nothing)
+                If bChanged Then Exit Sub
             ElseIf sResult = Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
             End If
@@ -303,6 +304,8 @@ Partial Public Class frmMain
     Private Sub btnCloseMsg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseMsg.Click
         RTB.Navigate("")
         txtSubject.Text = ""
+        txtMessage.Text = ""
+        lblFileName.Text = ""
         btnCloseMsg.Enabled = False
         chkMessage.Value = 0
         bMessage = False
@@ -334,7 +337,7 @@ Partial Public Class frmMain
     Private Sub UtilDataGrid_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles UtilDataGrid.UserAddedRow
         bChanged = True
     End Sub
-    Private Sub SaveSettings(ByVal sTitle As String)
+    Private Function SaveSettings(ByVal sTitle As String) As Boolean
         Dim cmdAdd As New SQLite.SQLiteCommand
         Dim iPort As Integer, sSQL As String, intIndex As Integer
 
@@ -382,11 +385,12 @@ Partial Public Class frmMain
             ' which is the profile just saved.
             intIndex = CInt(cmdAdd.ExecuteScalar)
             LoadSettings(intIndex)
-
+            Return True
         Catch ex As Exception
             ErrorMsg("Error occured saving settings to database!")
+            Return False
         End Try
-    End Sub
+    End Function
     Private Sub LoadSettings(Optional ByVal iIndex As Integer = 0)
         Dim da As SQLite.SQLiteDataAdapter
         Dim ds As New DataSet
@@ -510,7 +514,7 @@ Partial Public Class frmMain
             End Try
         End If
     End Sub
-    Private Sub EditSettings(ByVal sTitle As String)
+    Private Function EditSettings(ByVal sTitle As String) As Boolean
         Dim cmdEdit As New SQLite.SQLiteCommand
         Dim iPort As Integer, sSQL As String
         Dim iID As Integer
@@ -569,11 +573,12 @@ Partial Public Class frmMain
 
             cmdEdit.ExecuteNonQuery()
             LoadSettings(cboSettings.SelectedIndex)
-
+            Return True
         Catch ex As Exception
             ErrorMsg("Error occured saving settings to database!")
+            Return False
         End Try
-    End Sub
+    End Function
     Private Sub radEditSettings_CheckedChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles radEditSettings.CheckedChanged
         If radEditSettings.Checked Then
             txtSetName.Text = cboSettings.Text

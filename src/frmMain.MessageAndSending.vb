@@ -473,6 +473,7 @@ Partial Public Class frmMain
             Else
                 WriteToErrorLog(DataGrid.Rows(iRow).Cells(giEmail).Value.ToString, DataGrid, "Attachment not found!")
                 bAttachNotFound = True
+                gbError = True
                 oErrors.Value += 1
                 oCounter.Value += 1
                 If oTotalMsg.Value > 0 Then
@@ -544,14 +545,16 @@ Partial Public Class frmMain
             If txtSetName.Text = "" Then txtSetName.Text = cboSettings.Text
             Try
                 ' radEditSettings picks between updating an existing set and saving a new one.
-                ' After the first save, later saves edit that set.
+                ' After the first successful save, later saves edit that set.
                 If bIsEdit Then
-                    EditSettings(txtSetName.Text)
+                    bResult = EditSettings(txtSetName.Text)
                 Else
-                    SaveSettings(txtSetName.Text)
+                    bResult = SaveSettings(txtSetName.Text)
                 End If
-                radEditSettings.Checked = True
-                Saved()
+                If bResult Then
+                    radEditSettings.Checked = True
+                    Saved()
+                End If
             Catch ex As Exception
 
             End Try

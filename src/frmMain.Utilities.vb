@@ -628,9 +628,9 @@ Partial Public Class frmMain
                 End If
 
                 Timer1.Enabled = True
-                ' The loop ends only when iCountDown reaches 0, and this method never changes it
-                ' while waiting.
-                Do While Not iCountDown = 0
+                ' The loop ends once iCountDown has reached or passed 0: Timer1 keeps ticking while
+                ' a message box is open, and this method never changes it while waiting.
+                Do While iCountDown > 0
                     Application.DoEvents()
                 Loop
                 Timer1.Enabled = False

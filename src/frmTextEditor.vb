@@ -12,10 +12,14 @@ Public Class frmTextEditor
 
     Private Sub frmTextEditor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If bChanged Then
-            If frmMain.YesNo("Save changes?") = Windows.Forms.DialogResult.Yes Then
+            Dim DR As DialogResult = frmMain.YesNo("Save changes?")
+            If DR = Windows.Forms.DialogResult.Yes Then
                 btnSave_Click(Nothing, Nothing)
                 ' A cancelled save dialog leaves the text unsaved, so the editor stays open.
                 If bChanged Then e.Cancel = True
+            ElseIf DR = Windows.Forms.DialogResult.Cancel Then
+                ' Cancel keeps the editor open with its edits.
+                e.Cancel = True
             End If
         End If
     End Sub
@@ -42,6 +46,8 @@ Public Class frmTextEditor
             cboSize.Enabled = False
             btnPaste.Enabled = False
             btnCut.Enabled = False
+            btnSave.Enabled = False
+            btnSpell.Enabled = False
             bChanged = False
             cmFields.Enabled = False
         End If

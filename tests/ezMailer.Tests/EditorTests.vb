@@ -224,6 +224,10 @@ Public Class EditorTests
                         Click(te, "btnCopy_Click")
                         box.Select(0, 0)
                         Click(te, "btnPaste_Click")
+                        Reply = "Cancel"
+                        te.Close() ' Cancel at the prompt: the editor stays with its edits
+                        Assert.True(te.Visible)
+                        Reply = "Yes"
                         te.Close() ' Yes to saving, then the save dialog is cancelled: the editor stays
                         Assert.True(te.Visible)
                         Files.Enqueue(saved)
@@ -239,12 +243,12 @@ Public Class EditorTests
                     Sub(te)
                         Assert.Equal("Name2Name2", te.txtEditor.Text)
                         Assert.True(te.txtEditor.ReadOnly)
-                        Assert.False(te.cmFields.Enabled OrElse te.btnPaste.Enabled)
+                        Assert.False(te.cmFields.Enabled OrElse te.btnPaste.Enabled OrElse Field(te, "_btnSave").Enabled OrElse te.btnSpell.Enabled)
                         te.Close()
                     End Sub)
                 Click(f, "Preview_Click")
                 Check()
-                Assert.Equal({"Save changes?"}, Said)
+                Assert.Equal({"Save changes?", "Save changes?"}, Said)
             End Sub)
     End Sub
 End Class

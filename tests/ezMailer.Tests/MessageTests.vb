@@ -162,16 +162,20 @@ Public Class MessageTests
         Run(Sub()
                 Dim f = WithPage(html)
                 Click(f, "btnCloseMsg_Click")
-                Assert.Equal("", f.RTB.DocumentText)
-                Assert.Equal("", f.txtSubject.Text)
+                Assert.Equal({"", "", ""}, {f.RTB.DocumentText, f.txtSubject.Text, f.lblFileName.Text})
                 Assert.False(f.btnCloseMsg.Enabled)
                 f.txtSubject.Text = "Offer"
                 Click(f, "btnMsgOk_Click")
                 f.radText.Checked = True
+                Files.Enqueue(MakeFile("msg.txt", "Hi"))
+                Click(f, "cmdOpen_Click")
+                Click(f, "btnCloseMsg_Click")
+                f.txtSubject.Text = "Offer"
+                Click(f, "btnMsgOk_Click")
                 f.txtMessage.Text = "Hi"
                 f.txtSubject.Text = "  "
                 Click(f, "btnMsgOk_Click")
-                Assert.Equal({"Subject/Message is blank!", "Subject/Message is blank!"}, Said)
+                Assert.Equal({"Subject/Message is blank!", "Subject/Message is blank!", "Subject/Message is blank!"}, Said)
                 Assert.NotSame(f.tabSettings, f.TabControl1.SelectedTab)
                 f.txtSubject.Text = "Offer"
                 Click(f, "btnMsgOk_Click")

@@ -70,6 +70,9 @@ Public Class SendTests
                 Assert.Single(MailsTo("cid@pause.test", wait:=True))
                 Assert.Single(MailsTo("bob@pause.test"))
                 Assert.Empty(MailsTo("ann@pause.test").Concat(MailsTo("dan@pause.test")))
+                Click(f, "cmdStart_Click") ' a whole run whose only error is the missing attachment
+                Assert.Contains("Finished - Error(s) occurred" & vbCrLf & "please check Program Log!", Said)
+                Assert.True(f.btnErrorRows.Enabled)
             End Sub)
     End Sub
 
@@ -94,14 +97,19 @@ Public Class SendTests
                 f.chkSSL.Checked = True
                 f.cboBatch.SelectedIndex = 2
                 f.chkDelivery.Checked = True
+                f.txtImageURL.Text = "http://img.ezmailer.test/"
+                f.txtHTMLURL.Text = "http://guide.ezmailer.test/"
                 Files.Enqueue(def)
                 Click(f, "cmdSaveDef_Click")
                 Assert.Contains("Saved...", Said)
 
                 f = MainWindow()
+                Files.Enqueue(MakeFile("bad.def", "[Batch]", "SMTPWait=maybe"))
+                Click(f, "btnOpenDef_Click") ' a definition that can't be read through ends nothing
                 Files.Enqueue(def)
                 Click(f, "btnOpenDef_Click")
                 Assert.Equal("127.0.0.1", f.txtSMTP.Text)
+                Assert.Equal({"http://img.ezmailer.test/", "http://guide.ezmailer.test/"}, {f.txtImageURL.Text, f.txtHTMLURL.Text})
                 Assert.Equal(CStr(Port), f.txtPort.Text)
                 Assert.Equal("user", f.txtUsername.Text)
                 Assert.Equal("pw", f.txtPassword.Text)

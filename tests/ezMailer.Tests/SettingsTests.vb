@@ -77,8 +77,13 @@ Public Class SettingsTests
                 Assert.Equal("Work", f.cboSettings.Text)
                 Assert.Equal("work.ezmailer.test", f.txtSMTP.Text)
                 f.txtPort.Text = "25x"
+                Said.Clear()
                 Click(f, "btnSaveSettings_Click")
-                Assert.Contains("Error occured saving settings to database!", Said)
+                f.radNewSettings.Checked = True
+                f.txtSetName.Text = "Lab"
+                Click(f, "btnSaveSettings_Click") ' a new profile that fails stays new
+                Assert.Equal({"Error occured saving settings to database!", "Error occured saving settings to database!"}, Said)
+                Assert.True(f.radNewSettings.Checked)
                 Using cmd As New System.Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM Settings WHERE Description='Work'", MainModule.cnl)
                     Assert.Equal(1L, cmd.ExecuteScalar())
                 End Using

@@ -35,9 +35,11 @@ Public Class UtilityTests
                 f.UtilDataGrid.Rows.Add() ' a row the user added and left empty
                 Menu(f, 0, f.cmUtils.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Proper Capitalization"))
                 Click(f, "btnUtilOpenAddFile_Click") ' Yes to saving, then the save dialog is cancelled: the list stays
+                Click(f, "btnUtilClose_Click") ' the same on Close
+                Assert.Equal(2, f.UtilDataGrid.ColumnCount)
                 Files.Enqueue(IO.Path.Combine(dir, "out.txt"))
                 Click(f, "btnUtilClose_Click")
-                Assert.Equal(2, Said.Where(Function(s) s = "Save changes?").Count())
+                Assert.Equal(3, Said.Where(Function(s) s = "Save changes?").Count())
                 Assert.Equal("Ann Smith" & vbTab & "ann@u.test", IO.File.ReadAllLines(IO.Path.Combine(dir, "out.txt"))(1))
                 Assert.Equal(0, f.UtilDataGrid.ColumnCount)
             End Sub)
@@ -181,11 +183,16 @@ Public Class UtilityTests
                 Dim pdfs = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
                 Dim printed = If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs).Length, 0)
                 Click(p, "PrintClick")
+                Dim page As Text.RegularExpressions.Match = Nothing
                 For i = 1 To 100
-                    If IO.Directory.Exists(pdfs) AndAlso IO.Directory.GetFiles(pdfs).Length > printed Then Exit For
+                    If IO.Directory.Exists(pdfs) AndAlso IO.Directory.GetFiles(pdfs).Length > printed Then
+                        page = Text.RegularExpressions.Regex.Match(IO.File.ReadAllText(IO.Directory.GetFiles(pdfs).OrderBy(Function(pdf) IO.File.GetLastWriteTime(pdf)).Last()), "/MediaBox \[0 0 (\d+) (\d+)\]")
+                        If page.Success Then Exit For
+                    End If
                     Threading.Thread.Sleep(200)
                 Next
                 Assert.Equal(printed + 1, IO.Directory.GetFiles(pdfs).Length)
+                Assert.True(CInt(page.Groups(1).Value) > CInt(page.Groups(2).Value)) ' printed in landscape
                 Click(p, "cmdExit_Click")
             End Sub)
     End Sub
