@@ -267,6 +267,9 @@ Partial Public Class frmMain
 
         btnPause.Enabled = True
         btnStop.Enabled = True
+        ' Start stays off until this loop ends, so a click during the batch wait can't start a
+        ' second loop inside this one.
+        btnStart.Enabled = False
         ' Counters and UI state are touched only in manual mode. Automatic runs report through
         ' WriteToLog.
         If gbAuto = False Then
@@ -452,6 +455,7 @@ Partial Public Class frmMain
                 WriteToLog("SEND ERROR:  " & ex.Message & ex.StackTrace)
             End If
         End Try
+        SetButtons()
     End Sub
 
     ''' <summary>
@@ -471,7 +475,7 @@ Partial Public Class frmMain
                     rv = ";" & rv
                 End If
             Else
-                WriteToErrorLog(DataGrid.Rows(iRow).Cells(giEmail).Value.ToString, DataGrid, "Attachment not found!")
+                WriteToErrorLog(DataGrid.Rows(iRow).Cells(giEmail).Value.ToString, DataGrid, "ERROR:  Attachment not found!")
                 bAttachNotFound = True
                 gbError = True
                 oErrors.Value += 1

@@ -121,6 +121,7 @@ Public Class frmTextEditor
 
             frmMain.txtMessage.Font = Me.txtEditor.Font
             frmMain.txtMessage.Text = Me.txtEditor.Text
+            frmMain.lblFileName.Text = sf.FileName
             ' This is cleared before Close so FormClosing does not ask to save again.
             bChanged = False
             Me.Close()

@@ -237,6 +237,7 @@ Public Class EditorTests
                 Check()
                 Assert.Equal("%Name%%Name%", IO.File.ReadAllText(saved))
                 Assert.Equal("%Name%%Name%", f.txtMessage.Text)
+                Assert.Equal(saved, f.lblFileName.Text)
                 Assert.Equal(font, f.txtMessage.Font)
                 f.DataGrid.CurrentCell = f.DataGrid.Rows(1).Cells(0)
                 OnDialog = Function(d) Once(Of frmTextEditor)(d,

@@ -37,7 +37,7 @@ Public Class SendTests
                 Assert.Empty(MailsTo("cid@send.test"))
                 Dim log = Enumerable.Range(0, f.LogGrid.RowCount).Select(Function(r) CStr(f.LogGrid.Rows(r).Cells(3).Value)).ToList()
                 Assert.Contains("ERROR:  Blank E-Mail Address", log)
-                Assert.Contains("Attachment not found!", log)
+                Assert.Contains("ERROR:  Attachment not found!", log)
                 Assert.Equal(2, log.Where(Function(s) s = "Sent").Count())
                 Assert.Equal(4.0, Field(f, "oCounter").Value)
                 Assert.Equal(1, f.HistoryGrid.RowCount - If(f.HistoryGrid.AllowUserToAddRows, 1, 0))
@@ -51,16 +51,20 @@ Public Class SendTests
         Dim list = MakeFile("list.csv", "Name,EMail,ATTACH", "Ann,ann@pause.test,/no/such/file.pdf", "Bob,bob@pause.test," & file, "Cid,cid@pause.test," & file, "Dan,dan@pause.test," & file)
         Run(Sub()
                 Dim f = Ready(MainWindow(), list)
+                Dim startDuringRun As Boolean = True
                 Dim press = Sub(handler As String)
                                 Dim t As New Timer With {.Interval = 1}
                                 AddHandler t.Tick, Sub()
                                                        t.Stop()
+                                                       startDuringRun = f.btnStart.Enabled
                                                        Click(f, handler)
                                                    End Sub
                                 t.Start()
                             End Sub
                 press("cmdPause_Click")
                 Click(f, "cmdStart_Click")
+                Assert.False(startDuringRun) ' no second run can start inside this one
+                Assert.True(f.btnStart.Enabled)
                 Assert.Equal(2, f.iRow)
                 Assert.Single(MailsTo("bob@pause.test", wait:=True))
                 Assert.Empty(MailsTo("cid@pause.test"))
@@ -73,6 +77,10 @@ Public Class SendTests
                 Click(f, "cmdStart_Click") ' a whole run whose only error is the missing attachment
                 Assert.Contains("Finished - Error(s) occurred" & vbCrLf & "please check Program Log!", Said)
                 Assert.True(f.btnErrorRows.Enabled)
+                Dim errors = IO.Path.Combine(IO.Path.GetDirectoryName(list), "errors.txt")
+                Files.Enqueue(errors)
+                Click(f, "btnErrorRows_Click")
+                Assert.Contains("Ann" & vbTab & "ann@pause.test" & vbTab & "/no/such/file.pdf" & vbTab & "ERROR:  Attachment not found!", IO.File.ReadAllLines(errors))
             End Sub)
     End Sub
 
