@@ -333,6 +333,7 @@ Partial Public Class frmMain
                             End If
 
                             sAttach = ""
+                            bAttachNotFound = False
                             If iAttach <> -1 Then
                                 sAttach = ChkForAttach(iGridRow)
                             End If
@@ -455,7 +456,7 @@ Partial Public Class frmMain
                 WriteToLog("SEND ERROR:  " & ex.Message & ex.StackTrace)
             End If
         End Try
-        SetButtons()
+        btnStart.Enabled = True
     End Sub
 
     ''' <summary>

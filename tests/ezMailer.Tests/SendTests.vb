@@ -17,7 +17,7 @@ Public Class SendTests
     Public Sub Start_SendsOneMergedMailPerRecipient_LogsFailures_AddsHistory()
         Dim fixedFile = MakeFile("fixed.txt", "fixed part")
         Dim rowFile = MakeFile("row.txt", "row part")
-        Dim list = MakeFile("list.csv", "Name,EMail,ATTACH", "Ann,ann@send.test," & rowFile, "Bob,,", "Cid,cid@send.test,/no/such/file.pdf", "Dan,dan@send.test," & rowFile)
+        Dim list = MakeFile("list.csv", "Name,EMail,ATTACH", "Ann,ann@send.test," & rowFile, "Bob,,", "Cid,cid@send.test," & rowFile, "Dan,dan@send.test,/no/such/file.pdf")
         Run(Sub()
                 NewDatabase()
                 Dim f = Ready(MainWindow(), list)
@@ -33,8 +33,8 @@ Public Class SendTests
                 Assert.Contains("Disposition-Notification-To: <sender@ezmailer.test>", ann(0))
                 Assert.Contains("filename=fixed.txt", ann(0).Replace("""", ""))
                 Assert.Contains("filename=row.txt", ann(0).Replace("""", ""))
-                Assert.Single(MailsTo("dan@send.test"))
-                Assert.Empty(MailsTo("cid@send.test"))
+                Assert.Single(MailsTo("cid@send.test"))
+                Assert.Empty(MailsTo("dan@send.test"))
                 Dim log = Enumerable.Range(0, f.LogGrid.RowCount).Select(Function(r) CStr(f.LogGrid.Rows(r).Cells(3).Value)).ToList()
                 Assert.Contains("ERROR:  Blank E-Mail Address", log)
                 Assert.Contains("ERROR:  Attachment not found!", log)
@@ -42,6 +42,9 @@ Public Class SendTests
                 Assert.Equal(4.0, Field(f, "oCounter").Value)
                 Assert.Equal(1, f.HistoryGrid.RowCount - If(f.HistoryGrid.AllowUserToAddRows, 1, 0))
                 Assert.Contains("Finished - Error(s) occurred" & vbCrLf & "please check Program Log!", Said)
+                AddressTests.Open(f, MakeFile("plain.csv", "Name,EMail", "Eve,eve@send.test")) ' no ATTACH, after a last row without its file
+                Click(f, "cmdStart_Click")
+                Assert.Single(MailsTo("eve@send.test", wait:=True))
             End Sub)
     End Sub
 
