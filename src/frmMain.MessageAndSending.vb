@@ -333,6 +333,8 @@ Partial Public Class frmMain
                             End If
 
                             sAttach = ""
+                            ' Reset for every row, otherwise one missing file would block every
+                            ' later row, and every row of a later list without an ATTACH column.
                             bAttachNotFound = False
                             If iAttach <> -1 Then
                                 sAttach = ChkForAttach(iGridRow)
@@ -468,8 +470,6 @@ Partial Public Class frmMain
         Dim rv As String = ""
 
         Try
-            ' Reset for every row, otherwise one missing file would block every later row.
-            bAttachNotFound = False
             rv = DataGrid.Rows(iRow).Cells(iAttach).Value.ToString
             If IO.File.Exists(rv) Then
                 If cboAttachments.Items.Count > 0 Then
