@@ -9,6 +9,7 @@ Partial Public Class frmMain
     Private bMessage As Boolean = False
     Private bAddresses As Boolean = False
     Private bStop As Boolean = False 'stop sending
+    Private bSending As Boolean = False 'a send loop is running
     Public iRow As Integer = 0 'next row to send from
     Dim sLastMsg As String = ""
     Dim sText As String = ""

@@ -126,10 +126,11 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Start is enabled only after all three steps (list, message, settings) have been confirmed.
+    ''' Start is enabled only after all three steps (list, message, settings) have been confirmed,
+    ''' and never while a send loop runs.
     ''' </summary>
     Private Sub SetButtons()
-        btnStart.Enabled = bSettings And bMessage And bAddresses
+        btnStart.Enabled = bSettings And bMessage And bAddresses And Not bSending
     End Sub
 
 
@@ -270,6 +271,7 @@ Partial Public Class frmMain
         ' Start stays off until this loop ends, so a click during the batch wait can't start a
         ' second loop inside this one.
         btnStart.Enabled = False
+        bSending = True
         ' Counters and UI state are touched only in manual mode. Automatic runs report through
         ' WriteToLog.
         If gbAuto = False Then
@@ -417,13 +419,14 @@ Partial Public Class frmMain
 
                 ' Pause and Stop are checked between rows only, so the current message always
                 ' finishes first. Pause sets iRow to the row after this one for the resume. Stop
-                ' has already set iRow to 0.
+                ' sets it back to 0, as a row sent after the Stop click has counted it on.
                 If gbPaused = True Then
                     iRow = iGridRow + 1
                     Exit For
                 End If
                 If bStop Then
                     bStop = False
+                    iRow = 0
                     Exit For
                 End If
                 ' iCount counts only messages actually sent, so skipped or failed rows do not
@@ -458,6 +461,7 @@ Partial Public Class frmMain
                 WriteToLog("SEND ERROR:  " & ex.Message & ex.StackTrace)
             End If
         End Try
+        bSending = False
         btnStart.Enabled = True
     End Sub
 

@@ -84,6 +84,28 @@ Public Class SendTests
                 Files.Enqueue(errors)
                 Click(f, "btnErrorRows_Click")
                 Assert.Contains("Ann" & vbTab & "ann@pause.test" & vbTab & "/no/such/file.pdf" & vbTab & "ERROR:  Attachment not found!", IO.File.ReadAllLines(errors))
+                AddressTests.Open(f, AddressTests.List("eleven.csv", 11)) ' batch 10, wait 10 s
+                Click(f, "btnAddOk_Click")
+                f.cboWait.SelectedIndex = 1
+                Dim waits = 0
+                Dim inWait As New Timer With {.Interval = 20}
+                AddHandler inWait.Tick, Sub()
+                                            If Not f.Timer1.Enabled OrElse f.Timer1.Interval <> 1000 Then Return
+                                            f.Timer1.Interval = 1 ' the countdown ends at once
+                                            waits += 1
+                                            If waits > 1 Then Return
+                                            Click(f, "btnSettingsOk_Click") ' the way back to the Send tab
+                                            startDuringRun = f.btnStart.Enabled
+                                            Click(f, "cmdStop_Click")
+                                        End Sub
+                inWait.Start()
+                Click(f, "cmdStart_Click") ' stopped in the batch wait: one more mail, then the stop
+                Assert.False(startDuringRun)
+                Said.Clear()
+                Click(f, "cmdStart_Click") ' starts over from the first address
+                inWait.Stop()
+                Assert.All(Enumerable.Range(1, 11), Sub(i) Assert.Equal(2, MailsTo("name" & i & "@ezmailer.test").Count))
+                Assert.Equal({"Finished - 11 Sent"}, Said.Where(Function(s) s.StartsWith("Finished")))
             End Sub)
     End Sub
 
