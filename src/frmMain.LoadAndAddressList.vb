@@ -221,6 +221,9 @@ Partial Public Class frmMain
 
                         oTotalMsg.Value = iTotalAdd
 
+                    Else
+                        ' A definition's list keeps its giEmail; only the ATTACH column is found.
+                        SetKeyColumns()
                     End If
 
                 Else
@@ -286,7 +289,8 @@ Partial Public Class frmMain
 
             Me.Cursor = Cursors.Default
 
-            oKeyCols.ShowDialog()
+            ' No column chooser in auto mode (Open Definition, the unattended run).
+            If Not gbAuto Then oKeyCols.ShowDialog()
             oKeyCols.Dispose()
 
         Catch ex As Exception

@@ -175,7 +175,8 @@ Public Class SendTests
         IO.Directory.CreateDirectory(IO.Path.Combine(home, ".config/DraviVel/ezMailer"))
         IO.Directory.CreateDirectory(IO.Path.Combine(home, "ezMailer"))
         MakeDatabase(IO.Path.Combine(home, ".config/DraviVel/ezMailer/ezMailer.db3"))
-        Dim list = MakeFile("list.csv", "Name,EMail", "Ann,ann@auto.test", "Bob,bob@auto.test")
+        Dim own = MakeFile("ann.txt", "for Ann") ' an ATTACH column: each row its own file, Cal's is missing
+        Dim list = MakeFile("list.csv", "Name,EMail,Attach", "Ann,ann@auto.test," & own, "Bob,bob@auto.test," & own, "Cal,cal@auto.test," & own & ".missing")
         Dim page = MakeFile("msg.htm", "<html><head><title>Auto</title></head><body><P>Dear %Name%, see &amp; read</P></body></html>")
         Dim def = MakeFile("job.def", "[EMail]", "From=auto@ezmailer.test", "Name=Auto", "SMTP=127.0.0.1", "Port=" & Port,
                            "Username=", "Password=", "SSL=0", "Authenticate=0", "[Batch]", "Size=0", "Wait=0", "SMTPWait=True",
@@ -206,6 +207,8 @@ Public Class SendTests
         Assert.Contains("Message Sent To:  ann@auto.test", log)
         Dim ann = MailsTo("ann@auto.test")
         Assert.Single(ann)
+        Assert.Contains("name=ann.txt", ann(0))
+        Assert.Empty(MailsTo("cal@auto.test"))
         Assert.Contains("content-type: text/html", ann(0))
         Assert.Contains("Dear Ann, see & read", ann(0))
         Assert.Contains("<P>Dear Ann, see &amp; read</P><P>Sent using DraviVel ezMailer Version 2.10 Trial Edition</P></BODY>", ann(0))
