@@ -175,7 +175,7 @@ Public Class SendTests
         IO.Directory.CreateDirectory(IO.Path.Combine(home, ".config/DraviVel/ezMailer"))
         IO.Directory.CreateDirectory(IO.Path.Combine(home, "ezMailer"))
         MakeDatabase(IO.Path.Combine(home, ".config/DraviVel/ezMailer/ezMailer.db3"))
-        Dim own = MakeFile("ann.txt", "for Ann") ' an ATTACH column: each row its own file, Cal's is missing
+        Dim own = MakeFile("ann.txt", "for Ann") ' an ATTACH column: a row's file goes with its mail; Cal's is missing
         Dim list = MakeFile("list.csv", "Name,EMail,Attach", "Ann,ann@auto.test," & own, "Bob,bob@auto.test," & own, "Cal,cal@auto.test," & own & ".missing")
         Dim page = MakeFile("msg.htm", "<html><head><title>Auto</title></head><body><P>Dear %Name%, see &amp; read</P></body></html>")
         Dim def = MakeFile("job.def", "[EMail]", "From=auto@ezmailer.test", "Name=Auto", "SMTP=127.0.0.1", "Port=" & Port,
